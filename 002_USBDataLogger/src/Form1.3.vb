@@ -463,8 +463,8 @@ Partial Public Class Form1
             ReadThread(DeviceIndex).IsBackground = False
             ReadThread(DeviceIndex).Start(DeviceIndex)
 
-            ' This is the same message btnStop sends. btnStart sends StartDataStreaming instead.
-            Call SendControlMsg(CInt(CurrentInstance), ControlMessages.StartStopDataStreaming, Nothing)
+            ' This is the same message btnStop sends. btnStart sends StartData instead.
+            Call SendControlMsg(DeviceIndex, ControlMessages.StopData, Nothing)
         Else
             btnOpen.Enabled = True
             Exit Sub
@@ -472,7 +472,7 @@ Partial Public Class Form1
         btnOpen.Enabled = True
     End Sub
     Private Sub btnStart_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnStart.Click
-        Call SendControlMsg(CInt(CurrentInstance), ControlMessages.StartDataStreaming, Nothing)
+        Call SendControlMsg(CInt(CurrentInstance), ControlMessages.StartData, Nothing)
         ErrorPacketsCounter(CurrentInstance) = 0
         DataPacketsCounter(CurrentInstance) = 0
         ' Resetting the expected sequence number, together with the zeroed DataPacketsCounter,
@@ -491,7 +491,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub btnStop_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnStop.Click
-        Call SendControlMsg(CInt(CurrentInstance), ControlMessages.StartStopDataStreaming, Nothing)
+        Call SendControlMsg(CInt(CurrentInstance), ControlMessages.StopData, Nothing)
         lblLog.Items.Add("Instanse " & (CurrentInstance + 1).ToString & " Stopped.")
         textTime(CurrentInstance).Text = DateTime.Now.Subtract(StartTime(CurrentInstance)).TotalSeconds.ToString
         Dim NumOfPackets As Long = CLng(DataPacketsCounter(CurrentInstance) + ErrorPacketsCounter(CurrentInstance))
@@ -521,24 +521,24 @@ Partial Public Class Form1
     End Sub
 
     Private Sub btnPicVer_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGetPicVersion.Click
-        SendControlMsg(ControlMessages.GetPicVersion, Nothing)
+        SendControlMsg(ControlMessages.PICVersion, Nothing)
     End Sub
 
     Private Sub btnSensorsSoftwareDownload_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSensorsSoftwareDownload.Click
-        Call SendControlMsg(ControlMessages.DownloadMeasurmentTypes, Nothing)
+        Call SendControlMsg(ControlMessages.SoftwareUpdate, Nothing)
     End Sub
 
 
     Private Sub btnWriteData_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnWriteData.Click
-        SendControlMsg(ControlMessages.I2CWriteReg, New Byte() {HexStToByte(textWriteAddr.Text), HexStToByte(textWriteData.Text)})
+        SendControlMsg(ControlMessages.WriteRegister, New Byte() {HexStToByte(textWriteAddr.Text), HexStToByte(textWriteData.Text)})
     End Sub
 
     Private Sub btnReadData_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnReadData.Click
-        SendControlMsg(ControlMessages.I2CReadReg, New Byte() {HexStToByte(textWriteAddr.Text)})
+        SendControlMsg(ControlMessages.ReadRegister, New Byte() {HexStToByte(textWriteAddr.Text)})
     End Sub
 
     Private Sub btnGetSROMID_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnGetSROMID.Click
-        SendControlMsg(ControlMessages.GetID, Nothing)
+        SendControlMsg(ControlMessages.SensorsVersion, Nothing)
     End Sub
 
     Private Sub LoadFWFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -578,7 +578,7 @@ Partial Public Class Form1
 
     Private Sub btnGotoBootLoader_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBootLoader.Click
         lblLog.Items.Add("Sending reset command to device")
-        SendControlMsg(ControlMessages.Reset, Nothing)
+        SendControlMsg(ControlMessages.GoToBootLoader, Nothing)
         DeviceToReopen = mHidComm(CInt(CurrentInstance)).UniqueID
     End Sub
 

@@ -1,5 +1,5 @@
 Imports System.ComponentModel
-Imports BootloaderInterfaceHID.FWBL
+Imports BootLoaderHID
 Imports System.Runtime.InteropServices
 Imports System.Text
 Imports System.Threading
@@ -443,7 +443,7 @@ Partial Public Class Form1
                 Else
                     lblLog.Items.Add("Software download failed for sensors " + ParseSensorsNumbers(DataBuff(2)) + ".")
                 End If
-            Case ControlMessages.USB_INSTRUCTION_READ_ADD  ' // Read Reg - reply
+            Case ControlMessages.ReadRegister  ' // Read Reg - reply
                 Dim Data As String = ""
                 ' here we need to handle "time out/data not ready" - return from the software
                 ' meaning that a measument is not ready in the sensors. It is discarded for now
@@ -451,7 +451,7 @@ Partial Public Class Form1
                     Data += Hex(DataBuff(i)).ToUpper + "h "
                 Next
                 lblLog.Items.Add("Reading ADDR: " + Hex(DataBuff(2)).ToUpper + "h. Data: " + Data)
-            Case ControlMessages.USB_INSTRUCTION_READ_BOOTLOADER_VERSION
+            Case ControlMessages.PICVersion
                 ' Reply layout: bootloader version in bytes 2-17, firmware version in 18-33,
                 ' serial number in 34-49, all decoded with the system ANSI code page, so the
                 ' buffer must hold at least 50 bytes.
@@ -467,13 +467,13 @@ Partial Public Class Form1
                 textBLVersion(CurrentInstance).Text = System.Text.Encoding.Default.GetString(DataBuff, 2, 16)
                 textSWVersion(CurrentInstance).Text = FWVersion
                 textNumOfsensors(CurrentInstance).Text = NumOfsensors(CurrentInstance).ToString
-            Case ControlMessages.USB_INSTRUCTION_READ_SW_VERSION ' Get the software version
+            Case ControlMessages.SensorsVersion ' Get the software version
                 Dim FWVersion As String = ""
                 For i As Integer = 2 To DataLen - 1
                     FWVersion += Hex(DataBuff(i)).ToUpper + "h "
                 Next
                 lblLog.Items.Add("Sensors software version: " + FWVersion)
-            Case ControlMessages.USB_INSTRUCTION_INCOMING_SYNC_BUTTON_INDICATION  ' Button Pushed
+            Case ControlMessages.ButtonPressed  ' Button Pushed
                 If (DataBuff(2) = 1) Then
                     pnlSW1.BackColor = Color.Green
                     lblLog.Items.Add("Button Pressed.")
@@ -616,9 +616,9 @@ Partial Public Class Form1
         Dim Button As Integer = CInt(Strings.Right(DirectCast(sender, Windows.Forms.CheckBox).Name, 1))
 
         If (DirectCast(sender, Windows.Forms.CheckBox).Checked = True) Then
-            SendControlMsg(ControlMessages.USB_INSTRUCTION_ACTIVATE_LED_NUMBER, New Byte() {Button})
+            SendControlMsg(ControlMessages.LEDOn, New Byte() {Button})
         Else
-            SendControlMsg(ControlMessages.USB_INSTRUCTION_DEACTIVATE_LED_NUMBER, New Byte() {Button})
+            SendControlMsg(ControlMessages.LEDOff, New Byte() {Button})
         End If
     End Sub
 
@@ -645,8 +645,8 @@ Partial Public Class Form1
         Next
         ' The whole FlashWriteData array is sent, page number first; the read request follows so
         ' the reply can be checked against it.
-        SendControlMsg(ControlMessages.USB_INSTRUCTION_EXECUTE_WRITE_FLASH, FlashWriteData)
-        SendControlMsg(ControlMessages.USB_INSTRUCTION_READ_FLASH_PAGE, New Byte() {CByte(page)})
+        SendControlMsg(ControlMessages.WriteFlash, FlashWriteData)
+        SendControlMsg(ControlMessages.ReadFlash, New Byte() {CByte(page)})
     End Sub
 
     ''' <summary>

@@ -35,6 +35,10 @@ Partial Public Class Form1
         ReadI2CRegister = 21
         WriteI2CRegister = 22
         ButtonPressed = 23
+        USB_EXCECUTE_REPORT_SENSOR_IS_FOUND = 10
+        USB_EXCECUTE_SET_DPI = 11
+        USB_EXCECUTE_DOWNLOAD_SROM = 12
+        USB_EXCECUTE_ENABLE_LASERS_OUTPUT = 13
     End Enum
 
 
