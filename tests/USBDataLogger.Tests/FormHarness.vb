@@ -85,6 +85,7 @@ Public Module FormDriver
         F.CmbInst.SelectedIndex = N - 1
         F.btnOpen.PerformClick()
         Assert.True(WaitLog(F, "Instance " & N & " Opened."))
+        Assert.True(WaitFor(Function() F.btnStart.Enabled AndAlso F.btnBootLoader.Enabled))
     End Sub
 
     Public Sub CloseForm(ByVal F As USBDataLogger.Form1)
