@@ -143,7 +143,7 @@ Partial Public Class Form1
                     If RecvBuff(1) >= DebugPackCnt(Instance) Then
                         DebugLostPack(Instance) += CByte(RecvBuff(1) - DebugPackCnt(Instance))
                     Else
-                        DebugLostPack(Instance) += (RecvBuff(1) + (255 - DebugPackCnt(Instance)))
+                        DebugLostPack(Instance) += (RecvBuff(1) + (256 - DebugPackCnt(Instance)))
                     End If
                 End If
                 DebugPackCnt(Instance) = RecvBuff(1)

@@ -239,24 +239,31 @@ Friend Class Board
     End Sub
 
     Private Sub Unplug(ByVal why As String)
-        Dim ports() As BoardPort
         SyncLock mLock
             If mGone Then Return
             mGone = True
+        End SyncLock
+        Say("unplugged (" & why & ")")
+        DropPorts()
+        SyncLock Registry
+            Dim b As Board = Nothing
+            If Registry.TryGetValue(UniqueID, b) AndAlso b Is Me Then Registry.Remove(UniqueID)
+        End SyncLock
+    End Sub
+
+    ''' <summary>Takes the board off the bus: every open handle goes invalid and streaming stops.</summary>
+    Private Sub DropPorts()
+        Dim ports() As BoardPort
+        SyncLock mLock
             mOnBus = False
             mGeneration += 1
             mStreaming = False
             ports = mPorts.ToArray()
             mPorts.Clear()
         End SyncLock
-        Say("unplugged (" & why & ")")
         For Each p As BoardPort In ports
             p.Wake()
         Next
-        SyncLock Registry
-            Dim b As Board = Nothing
-            If Registry.TryGetValue(UniqueID, b) AndAlso b Is Me Then Registry.Remove(UniqueID)
-        End SyncLock
     End Sub
 
     Private ReadOnly Property OnBus() As Boolean
@@ -309,19 +316,11 @@ Friend Class Board
 
     ''' <summary>Leaves the bus (all handles go invalid) and comes back after OffBusMs in the given mode.</summary>
     Private Sub LeaveBus(ByVal toBootloader As Boolean)
-        Dim ports() As BoardPort
         SyncLock mLock
             If mGone OrElse Not mOnBus Then Return
-            mOnBus = False
-            mGeneration += 1
-            mStreaming = False
-            ports = mPorts.ToArray()
-            mPorts.Clear()
         End SyncLock
         Say("left the bus, back in " & OffBusMs & " ms in " & If(toBootloader, "bootloader", "application") & " mode")
-        For Each p As BoardPort In ports
-            p.Wake()
-        Next
+        DropPorts()
         Dim t As New Thread(
             Sub()
                 Thread.Sleep(OffBusMs)
