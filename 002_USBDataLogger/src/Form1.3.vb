@@ -110,7 +110,7 @@ Partial Public Class Form1
 
         If Stopwatch(Instance) IsNot Nothing Then
             MaxPacketInterval(Instance) = CInt(Math.Max(Stopwatch(Instance).ElapsedMilliseconds, MaxPacketInterval(Instance)))
-            Stopwatch(Instance).Reset()
+            Stopwatch(Instance).Restart()
 
         End If
 
