@@ -272,7 +272,6 @@ Partial Public Class Form1
 
                 ElseIf mModel(Instance) = "TBD" Then
                 End If
-                ABS_Y1 = ABS_Y1 + DY1
 
                 ' Offset 30 is the first byte after the eight 3-byte samples (6 + 8 * 3).
                 index = 30 ' Skip to the end of the current analog sampels
