@@ -61,6 +61,32 @@ Public Class ConnectionJobTests
         End Using
     End Sub
 
+    ' P24 with two boards: while instance 2 is chosen and streaming, board 1 is unplugged and reopened
+    ' into slot 1; the reopen speaks to board 1 only, so board 2 goes on streaming.
+    <Fact>
+    Public Sub ReopenedBoardLeavesOtherStreaming()
+        Using Boards As New BoardFolder()
+            Boards.Add("B1", "0100000001010100", 63, Packet(&H30, 54))
+            Boards.Add("B2", "0100000001010100", 63, Packet(&H30, 54))
+            Dim F = StartForm(2)
+            Try
+                OpenInstance(F, 1)
+                OpenInstance(F, 2)
+                Click(F.btnStart)
+                Assert.True(Streams(F, F.TB_DataPacketsCounter1))
+                Boards.Unplug("B1")
+                Assert.True(WaitLog(F, "Instance 1 Closed."))
+                Boards.PlugBack("B1")
+                Assert.True(WaitLog(F, "Reopening device 1"))
+                Assert.True(WaitFor(Function() LastLine(F, "Instance 1 Opened.") > LastLine(F, "Reopening device 1")))
+                Dim Before As Long = CLng(F.TB_DataPacketsCounter1.Text)
+                Assert.True(WaitFor(Function() CLng(F.TB_DataPacketsCounter1.Text) > Before + 10))
+            Finally
+                CloseForm(F)
+            End Try
+        End Using
+    End Sub
+
     ' P25: Bug Test with exactly one board, not opened by the program, shows nothing and returns.
     <Fact>
     Public Sub BugTestPassesSilently()
