@@ -13,7 +13,7 @@ Public Class BootloaderTests
     End Function
 
     Private Shared Function Count(ByVal F As USBDataLogger.Form1, ByVal Text As String) As Integer
-        Return F.lblLog.Items.Cast(Of Object).Count(Function(i) CStr(i).Contains(Text))
+        Return LogLines(F).Where(Function(i) i.Contains(Text)).Count()
     End Function
 
     ' P21 and P23: EncryptHEX's .mfw lands beside the hex file; "Download FW" resets the board into its

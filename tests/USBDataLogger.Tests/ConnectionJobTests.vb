@@ -11,8 +11,7 @@ Public Class ConnectionJobTests
     End Function
 
     Private Shared Function LastLine(ByVal F As USBDataLogger.Form1, ByVal Text As String) As Integer
-        Dim Items = F.lblLog.Items.Cast(Of Object).Select(Function(i) CStr(i)).ToList()
-        Return Items.FindLastIndex(Function(s) s.Contains(Text))
+        Return LogLines(F).FindLastIndex(Function(s) s.Contains(Text))
     End Function
 
     ' P2: instance 1 opens (logged), streams while open, its Device 1 Information is filled by

@@ -64,8 +64,18 @@ Public Module FormDriver
         WaitFor(Function() False, Ms)
     End Sub
 
+    ''' <summary>The log list's lines; read again when a reader thread adds one meanwhile.</summary>
+    Public Function LogLines(ByVal F As USBDataLogger.Form1) As List(Of String)
+        Do
+            Try
+                Return F.lblLog.Items.Cast(Of Object).Select(Function(i) CStr(i)).ToList()
+            Catch ex As InvalidOperationException
+            End Try
+        Loop
+    End Function
+
     Public Function LogHas(ByVal F As USBDataLogger.Form1, ByVal Text As String) As Boolean
-        Return F.lblLog.Items.Cast(Of Object).Any(Function(i) CStr(i).Contains(Text))
+        Return LogLines(F).Any(Function(i) i.Contains(Text))
     End Function
 
     Public Function WaitLog(ByVal F As USBDataLogger.Form1, ByVal Text As String, Optional ByVal TimeoutMs As Integer = 5000) As Boolean
