@@ -8,7 +8,7 @@ Public Class CommandTests
         Next
         Dim F = StartForm(Specs.Length)
         For n As Integer = 1 To Specs.Length
-            Open(F, n)
+            OpenInstance(F, n)
             F.btnGetPicVersion.PerformClick()
             Dim Version As Label = If(n = 1, F.LB_SW_Version0, F.LB_SW_Version1)
             Assert.True(WaitFor(Function() Version.Text <> ""), "no versions from B" & n)
@@ -16,16 +16,10 @@ Public Class CommandTests
         Return F
     End Function
 
-    ''' <summary>Opens instance N and waits for the display timer to enable the command buttons.</summary>
-    Private Sub Open(ByVal F As USBDataLogger.Form1, ByVal N As Integer)
-        OpenInstance(F, N)
-        Assert.True(WaitFor(Function() F.btnGetPicVersion.Enabled))
-    End Sub
-
     Private Function Opened(ByVal Boards As BoardFolder, ParamArray Samples() As String) As USBDataLogger.Form1
         Boards.Add("B1", "0100000001010100", 63, Samples)
         Dim F = StartForm(1)
-        Open(F, 1)
+        OpenInstance(F, 1)
         Return F
     End Function
 

@@ -1,11 +1,6 @@
 ' P2, P24-P27 through Form1 and the stand-in boards.
 Public Class ConnectionJobTests
 
-    Private Shared Sub Click(ByVal B As Button)
-        Assert.True(WaitFor(Function() B.Enabled), B.Name & " stays disabled")
-        B.PerformClick()
-    End Sub
-
     Private Shared Function Streams(ByVal F As USBDataLogger.Form1, ByVal Counter As TextBox) As Boolean
         Return WaitFor(Function() CInt(Counter.Text) > 0)
     End Function

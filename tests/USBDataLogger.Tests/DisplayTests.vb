@@ -10,7 +10,6 @@ Public Class DisplayTests
             Dim F = StartForm(1)
             Try
                 OpenInstance(F, 1)
-                Assert.True(WaitFor(Function() F.btnStart.Enabled))
                 F.btnGetPicVersion.PerformClick()
                 Assert.True(WaitLog(F, "Sensor Type:"))
                 F.btnStart.PerformClick()

@@ -98,6 +98,12 @@ Public Module FormDriver
         Assert.True(WaitFor(Function() F.btnStart.Enabled AndAlso F.btnBootLoader.Enabled))
     End Sub
 
+    ''' <summary>Clicks B once it is enabled, as a user waits for it.</summary>
+    Public Sub Click(ByVal B As Button)
+        Assert.True(WaitFor(Function() B.Enabled), B.Name & " stays disabled")
+        B.PerformClick()
+    End Sub
+
     Public Sub CloseForm(ByVal F As USBDataLogger.Form1)
         F.Close()
         F.Dispose()

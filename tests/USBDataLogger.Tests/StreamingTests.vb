@@ -1,11 +1,6 @@
 ' P3 and P20 through Form1 and one stand-in board.
 Public Class StreamingTests
 
-    Private Shared Sub Click(ByVal B As Button)
-        Assert.True(WaitFor(Function() B.Enabled), B.Name & " stays disabled")
-        B.PerformClick()
-    End Sub
-
     Private Shared Function Packets(ByVal F As USBDataLogger.Form1) As Integer
         Return CInt(F.TB_DataPacketsCounter0.Text)
     End Function
