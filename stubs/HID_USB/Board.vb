@@ -119,7 +119,6 @@ Friend Class Board
     ' The registry: at most one board object per UniqueID while its file is there. Lock order:
     ' Registry before a board's mLock, a board's mLock before nothing (ports are fed outside it).
     Private Shared ReadOnly Registry As New Dictionary(Of String, Board)(StringComparer.Ordinal)
-    Private Shared ReadOnly InfoCache As New Dictionary(Of String, KeyValuePair(Of String, BoardInfo))(StringComparer.Ordinal)
     Private Shared ReadOnly Clock As Stopwatch = Stopwatch.StartNew()
 
     Friend ReadOnly UniqueID As String
@@ -166,18 +165,13 @@ Friend Class Board
         Return Path.GetFullPath(dir)
     End Function
 
-    ''' <summary>The board file's keys, cached while the file is unchanged; Nothing for other files.</summary>
+    ''' <summary>The board file's keys; Nothing for other files.</summary>
     Private Shared Function LoadInfo(ByVal path As String) As BoardInfo
         If IO.Path.GetFileName(path).StartsWith(".") Then Return Nothing
         Try
             Dim fi As New FileInfo(path)
             If Not fi.Exists OrElse fi.Length > 4096 Then Return Nothing   ' samples files are no board files
-            Dim stamp As String = fi.LastWriteTimeUtc.Ticks & "/" & fi.Length
-            Dim cached As KeyValuePair(Of String, BoardInfo) = Nothing
-            If InfoCache.TryGetValue(path, cached) AndAlso cached.Key = stamp Then Return cached.Value
-            Dim info As BoardInfo = BoardInfo.Parse(path)
-            InfoCache(path) = New KeyValuePair(Of String, BoardInfo)(stamp, info)
-            Return info
+            Return BoardInfo.Parse(path)
         Catch ex As Exception When TypeOf ex Is IOException OrElse TypeOf ex Is FormatException OrElse TypeOf ex Is OverflowException OrElse TypeOf ex Is UnauthorizedAccessException
             Console.WriteLine("HID_USB: board file " & path & " unreadable: " & ex.Message)
             Return Nothing
