@@ -13,8 +13,8 @@ Partial Public Class Form1
         AddHandler AppDomain.CurrentDomain.UnhandledException, New UnhandledExceptionEventHandler(AddressOf MyHandler)
         CmbInst.Items.Clear()
         btnClose.Enabled = False
-        ' Reader threads write straight into controls such as lblLog and TBStatus. This turns off
-        ' the cross-thread check that would otherwise throw on those writes.
+        ' Reader threads hand their packets to the UI thread (GetUSBData). This turns off the
+        ' cross-thread check on control writes all the same.
         Control.CheckForIllegalCrossThreadCalls = False
         FillCheckBoxPointers()
         textPacketSize0.Text = PacketSize.ToString
@@ -114,7 +114,7 @@ Partial Public Class Form1
 
         End If
 
-        ExtractDataFromRecBuffer(Instance, RecvBuff, NumOfBytesRead)
+        BeginInvoke(Sub() ExtractDataFromRecBuffer(Instance, RecvBuff, NumOfBytesRead))
 
 
     End Sub

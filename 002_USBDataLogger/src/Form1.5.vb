@@ -14,8 +14,7 @@ Partial Public Class Form1
 
 
     ''' <summary>
-    ''' The handlers pass command codes as literals, so renumbering here does not change what they
-    ''' send.
+    ''' The handlers pass these members, so renumbering here changes what they send.
     ''' </summary>
     Public Enum ControlMessages As Byte
         SoftwareUpdate = 1

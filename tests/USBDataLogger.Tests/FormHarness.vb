@@ -64,14 +64,8 @@ Public Module FormDriver
         WaitFor(Function() False, Ms)
     End Sub
 
-    ''' <summary>The log list's lines; read again when a reader thread adds one meanwhile.</summary>
     Public Function LogLines(ByVal F As USBDataLogger.Form1) As List(Of String)
-        Do
-            Try
-                Return F.lblLog.Items.Cast(Of Object).Select(Function(i) CStr(i)).ToList()
-            Catch ex As InvalidOperationException
-            End Try
-        Loop
+        Return F.lblLog.Items.Cast(Of Object).Select(Function(i) CStr(i)).ToList()
     End Function
 
     Public Function LogHas(ByVal F As USBDataLogger.Form1, ByVal Text As String) As Boolean

@@ -37,6 +37,27 @@ Public Class StreamingTests
         End Using
     End Sub
 
+    ' Packets are decoded on the UI thread, not on the reader thread: while the test holds the UI
+    ' thread the log list stays as it is, and it grows once messages are pumped.
+    <Fact>
+    Public Sub PacketsAreHandledOnTheUIThread()
+        Using Boards As New BoardFolder()
+            Boards.Add("B1", "0100000001010100", 63, Packet(&H30, 20))
+            Dim F = StartForm(1)
+            Try
+                OpenInstance(F, 1)
+                Click(F.btnStart)
+                Assert.True(WaitLog(F, "Packet received with wrong size - 20"))
+                Dim Lines As Integer = F.lblLog.Items.Count
+                Threading.Thread.Sleep(300)
+                Assert.Equal(Lines, F.lblLog.Items.Count)
+                Assert.True(WaitFor(Function() F.lblLog.Items.Count > Lines))
+            Finally
+                CloseForm(F)
+            End Try
+        End Using
+    End Sub
+
     ' P20: raw packets go to log.out only while "Write data to Log File" is ticked; Clear Log and a
     ' double click on the list empty it.
     <Fact>
