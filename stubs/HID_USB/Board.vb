@@ -1,9 +1,10 @@
 ' Stand-in for the sensor board on the HID bus: it streams its samples and answers each command
-' Form1 sends, in application mode and in the bootloader mode that the project defines. One small key=value file per attached board in the folder named by the
-' environment variable HID_USB_BOARDS; the file's name is the board's UniqueID (names starting with
-' '.' are not boards). Keys: VID, PID, Serial, Bootloader, Firmware, SensorMask, SROM, Samples, Key
-' (paths relative to the folder). Deleting the file unplugs the board; putting it back plugs it in
-' again with a fresh state. Every command is printed on the console with what the board did.
+' Form1 sends, in application mode and in the bootloader mode that the project defines. One small
+' key=value file per attached board in the folder named by the environment variable HID_USB_BOARDS;
+' the file's name is the board's UniqueID (names starting with '.' are not boards). Keys: VID, PID,
+' Serial, Bootloader, Firmware, SensorMask, SROM, Samples, Key (paths relative to the folder).
+' Deleting the file unplugs the board; putting it back plugs it in again with a fresh state. Every
+' command is printed on the console with what the board did.
 Imports System.Collections.Generic
 Imports System.Diagnostics
 Imports System.IO

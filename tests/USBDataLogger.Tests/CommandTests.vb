@@ -16,13 +16,6 @@ Public Class CommandTests
         Return F
     End Function
 
-    Private Function Opened(ByVal Boards As BoardFolder, ParamArray Samples() As String) As USBDataLogger.Form1
-        Boards.Add("B1", "0100000001010100", 63, Samples)
-        Dim F = StartForm(1)
-        OpenInstance(F, 1)
-        Return F
-    End Function
-
     ' P10 with its rules: a sensor board (circuit 07) has 1 sensor whatever its model says; an
     ' unknown model shows no model and 6 sensors.
     <Fact>

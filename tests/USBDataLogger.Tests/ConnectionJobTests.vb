@@ -14,10 +14,8 @@ Public Class ConnectionJobTests
     <Fact>
     Public Sub OpenStreamCloseClearsDeviceInfo()
         Using Boards As New BoardFolder()
-            Boards.Add("B1", "0100000001010100", 63, Packet(&H30, 54))
-            Dim F = StartForm(1)
+            Dim F = Opened(Boards, Packet(&H30, 54))
             Try
-                OpenInstance(F, 1)
                 Click(F.btnStart)
                 Assert.True(Streams(F, F.TB_DataPacketsCounter0))
                 Click(F.btnGetPicVersion)
@@ -37,10 +35,8 @@ Public Class ConnectionJobTests
     <Fact>
     Public Sub UnpluggedBoardIsClosedAndReopened()
         Using Boards As New BoardFolder()
-            Boards.Add("B1", "0100000001010100", 63, Packet(&H30, 54))
-            Dim F = StartForm(1)
+            Dim F = Opened(Boards, Packet(&H30, 54))
             Try
-                OpenInstance(F, 1)
                 Boards.Unplug("B1")
                 Assert.True(WaitLog(F, "Instance 1 Closed."))
                 Assert.True(WaitFor(Function() F.btnDeviceCount.Text = "0"))
@@ -144,11 +140,9 @@ Public Class ConnectionJobTests
     <Fact>
     Public Sub ClosingWindowClosesBoard()
         Using Boards As New BoardFolder()
-            Boards.Add("B1", "0100000001010100", 63, Packet(&H30, 54))
-            Dim F = StartForm(1)
+            Dim F = Opened(Boards, Packet(&H30, 54))
             Dim Watch As HID_USB.USBDevice = Nothing   ' a second handle that sees what the board sends
             Try
-                OpenInstance(F, 1)
                 Click(F.btnStart)
                 Assert.True(Streams(F, F.TB_DataPacketsCounter0))
                 Watch = New HID_USB.USBDevice("B1")

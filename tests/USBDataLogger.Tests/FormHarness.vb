@@ -92,6 +92,14 @@ Public Module FormDriver
         Assert.True(WaitFor(Function() F.btnStart.Enabled AndAlso F.btnBootLoader.Enabled))
     End Sub
 
+    ''' <summary>Plugs in board B1 (an HT100 streaming Samples), starts the form and opens instance 1.</summary>
+    Public Function Opened(ByVal Boards As BoardFolder, ParamArray Samples() As String) As USBDataLogger.Form1
+        Boards.Add("B1", "0100000001010100", 63, Samples)
+        Dim F = StartForm(1)
+        OpenInstance(F, 1)
+        Return F
+    End Function
+
     ''' <summary>Clicks B once it is enabled, as a user waits for it.</summary>
     Public Sub Click(ByVal B As Button)
         Assert.True(WaitFor(Function() B.Enabled), B.Name & " stays disabled")

@@ -13,11 +13,9 @@ Public Class StreamingTests
     Public Sub StartStopCountsPackets()
         Using Boards As New BoardFolder()
             Dim P As String = Packet(&H30, 54)
-            Boards.Add("B1", "0100000001010100", 63, {"lose 248", P, P, Packet(&H30, 20), P, "lose 8", P,
+            Dim F = Opened(Boards, {"lose 248", P, P, Packet(&H30, 20), P, "lose 8", P,
                 Packet(&H35, 3, 1, 99, 2, 4)}.Concat(Enumerable.Repeat("lose 0", 20)).Concat(Enumerable.Repeat(P, 60)).ToArray())
-            Dim F = StartForm(1)
             Try
-                OpenInstance(F, 1)
                 Click(F.btnStart)
                 Dim Clock = Diagnostics.Stopwatch.StartNew()
                 Assert.True(WaitFor(Function() Packets(F) >= 15))
@@ -42,10 +40,8 @@ Public Class StreamingTests
     <Fact>
     Public Sub PacketsAreHandledOnTheUIThread()
         Using Boards As New BoardFolder()
-            Boards.Add("B1", "0100000001010100", 63, Packet(&H30, 20))
-            Dim F = StartForm(1)
+            Dim F = Opened(Boards, Packet(&H30, 20))
             Try
-                OpenInstance(F, 1)
                 Click(F.btnStart)
                 Assert.True(WaitLog(F, "Packet received with wrong size - 20"))
                 Dim Lines As Integer = F.lblLog.Items.Count
