@@ -174,7 +174,7 @@ namespace OpenGLView
 			OpenGL.glLoadIdentity();
 
 			// perspective projection using the control's aspect ratio
-			GLU.gluPerspective(45,(((double)Size.Width)/((double) Size.Height)),0.1,100.0);
+			GLU.gluPerspective(45,(((double)Size.Width)/((double) Math.Max(Size.Height, 1))),0.1,100.0);
 
 
 			//  reset scene configuration
@@ -213,9 +213,9 @@ namespace OpenGLView
 			w = Vector3.CrossProduct(u,v);
 			// The third row holds the negated view direction, since OpenGL's camera looks down -z.
 			v *= -1;
-			m[0] = (float)u.X; m[1] = (float)u.Y; m[2] = (float)u.Z;
-			m[4] = (float)w.X; m[5] = (float)w.Y; m[6] = (float)w.Z;
-			m[8] = (float)v.X; m[9] = (float)v.Y; m[10] = (float)v.Z;
+			m[0] = (float)u.X; m[4] = (float)u.Y; m[8] = (float)u.Z;
+			m[1] = (float)w.X; m[5] = (float)w.Y; m[9] = (float)w.Z;
+			m[2] = (float)v.X; m[6] = (float)v.Y; m[10] = (float)v.Z;
 			m[3] = m[7] = m[11] = 0;
 			// The eye position is written into the translation slots of the column-major matrix.
 			m[12] = eyex; m[13] = eyey; m[14] = eyez; m[15] = 1;

@@ -400,7 +400,11 @@ Partial Public Class Form1
             ReadThread(DeviceIdx) = Nothing
         End If
         textTime(DeviceIdx).Text = DateTime.Now.Subtract(StartTime(DeviceIdx)).TotalSeconds.ToString
-        textPps(DeviceIdx).Text = CStr((CDbl(textTime(DeviceIdx).Text) / (DataPacketsCounter(DeviceIdx) + ErrorPacketsCounter(DeviceIdx))) * 1000)
+        If DataPacketsCounter(DeviceIdx) + ErrorPacketsCounter(DeviceIdx) = 0 Then
+            textPps(DeviceIdx).Text = "0"
+        Else
+            textPps(DeviceIdx).Text = CStr((CDbl(textTime(DeviceIdx).Text) / (DataPacketsCounter(DeviceIdx) + ErrorPacketsCounter(DeviceIdx))) * 1000)
+        End If
         textSerialNumber(DeviceIdx).Text = ""
         textBLVersion(DeviceIdx).Text = ""
         textSWVersion(DeviceIdx).Text = ""
@@ -426,9 +430,9 @@ Partial Public Class Form1
 
         ErrorPacketsCounter(DeviceIndex) = 0
         DataPacketsCounter(DeviceIndex) = 0
-        TB_DataPacketsCounter0.Text = "0"
-        TB_ErrorPacketsCounter0.Text = "0"
-        TB_Time0.Text = "0"
+        textDataPacketsCounter(DeviceIndex).Text = "0"
+        textErrorPacketsCounter(DeviceIndex).Text = "0"
+        textTime(DeviceIndex).Text = "0"
         ProgressBar1.Value = 0
         If mHidComm(DeviceIndex) Is Nothing Then
 

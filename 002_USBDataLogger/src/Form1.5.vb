@@ -238,9 +238,11 @@ Partial Public Class Form1
             USBDevice.GetAllDevices(&HFAFA, 1240, List)
             If List.Count <> 1 Then
                 MessageBox.Show("Device reported incorrect device count")
+                Dev.Dispose()
                 Exit Sub
             End If
         Next
+        Dev.Dispose()
     End Sub
 
     Private Sub Form1_Move(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Move

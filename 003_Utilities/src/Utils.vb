@@ -48,7 +48,7 @@ Public Module Utils
                                ByVal ArrayLen As Byte) As Double
         'Convert Array into Num
 
-        Dim i As Byte
+        Dim i As Integer
         Dim n As Double
 
         ' Reads big-endian, the inverse of NumToArray; ArrayLen 0 returns 0.
@@ -90,7 +90,7 @@ Public Module Utils
 
     Function SingleToLong(ByVal n As Single) As Long
         'Convert this sort of number 12345.56 --> 1234556
-        SingleToLong = Fix(n * 100)
+        SingleToLong = Fix(CDec(n) * 100)
     End Function
 
     Sub OpenLog(ByVal AppPath As String)
@@ -148,12 +148,11 @@ Public Module Utils
     Function ArrayToHexString(ByRef Data() As Byte, ByVal index As Integer, _
                               ByVal Len As Integer) As String
         Dim SB As System.Text.StringBuilder
-        Dim i As Byte
+        Dim i As Integer
         Dim S As String
 
         SB = New System.Text.StringBuilder(Len * 3 + 1)
-        ' Len may be at most 256 because i is a Byte. Each byte gives two hex digits and a space,
-        ' e.g. {1, 171} gives "01 AB ".
+        ' Each byte gives two hex digits and a space, e.g. {1, 171} gives "01 AB ".
         For i = 0 To Len - 1
             SB.Append(Data(index + i).ToString("X2") & " ")
         Next

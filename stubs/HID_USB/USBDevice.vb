@@ -77,7 +77,7 @@ Public Class USBDevice
         GC.SuppressFinalize(Me)
     End Sub
 
-    ' A handle left open and dropped (Bug Test leaves one) is closed when it is collected.
+    ' A handle left open and dropped is closed when it is collected.
     Protected Overrides Sub Finalize()
         Dispose()
     End Sub

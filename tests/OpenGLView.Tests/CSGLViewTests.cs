@@ -35,6 +35,24 @@ public class CSGLViewTests
 		}
 	}
 
+	// The ring lies in the x-y plane and +z is up, so seen along x, as along y, it is a flat band across the view.
+	[Fact]
+	public void RingSeenSidewaysIsAFlatBand()
+	{
+		using (Bitmap pic = Picture(1, 0, 0))
+		{
+			int left = pic.Width, right = -1, top = pic.Height, bottom = -1;
+			for (int y = 0; y < pic.Height; y++)
+				for (int x = 0; x < pic.Width; x++)
+					if (pic.GetPixel(x, y).ToArgb() != Color.Black.ToArgb())
+					{
+						left = System.Math.Min(left, x); right = System.Math.Max(right, x);
+						top = System.Math.Min(top, y); bottom = System.Math.Max(bottom, y);
+					}
+			Assert.True(right - left > 2 * (bottom - top), "width " + (right - left) + ", height " + (bottom - top));
+		}
+	}
+
 	[Fact]
 	public void OtherAxisValuesGiveAnotherPicture()
 	{

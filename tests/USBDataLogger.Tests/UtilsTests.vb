@@ -13,6 +13,7 @@ Public Class UtilsTests
         Assert.Equal(New Byte() {0, 1, 2, 0, 0, 0}, a)
         Assert.Equal(3, idx)
         Assert.Equal(258.0, Utils.ArrayToNum(a, 1, 2))
+        Assert.Equal(0.0, Utils.ArrayToNum(a, 1, 0))
 
         ' StrToArray: pads with zeros up to StrLen; a longer string is written in full.
         Dim s(7) As Byte
@@ -31,6 +32,7 @@ Public Class UtilsTests
         Assert.Equal(New Byte() {30, 11, 7, 229}, d)
         Assert.Equal(4, idx)
         Assert.Equal(1234556L, Utils.SingleToLong(12345.56F))
+        Assert.Equal(53L, Utils.SingleToLong(0.53F))
         Assert.Equal(New Byte() {65, &HC3, &HA9}, Utils.StrToByteArray("Aé"))
     End Sub
 
@@ -62,6 +64,10 @@ Public Class UtilsTests
     <Fact>
     Public Sub U3_ArrayToHexString()
         Assert.Equal("01 AB ", Utils.ArrayToHexString(New Byte() {0, 1, 171, 255}, 1, 2))
+        Assert.Equal("", Utils.ArrayToHexString(New Byte() {1}, 0, 0))
+        Dim Full(255) As Byte
+        Full(255) = 171
+        Assert.EndsWith("00 AB ", Utils.ArrayToHexString(Full, 0, 256))
     End Sub
 
     <Fact>
