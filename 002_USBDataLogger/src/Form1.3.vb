@@ -400,10 +400,11 @@ Partial Public Class Form1
             ReadThread(DeviceIdx) = Nothing
         End If
         textTime(DeviceIdx).Text = DateTime.Now.Subtract(StartTime(DeviceIdx)).TotalSeconds.ToString
-        If DataPacketsCounter(DeviceIdx) + ErrorPacketsCounter(DeviceIdx) = 0 Then
+        Dim NumOfPackets As Long = CLng(DataPacketsCounter(DeviceIdx) + ErrorPacketsCounter(DeviceIdx))
+        If NumOfPackets = 0 Then
             textPps(DeviceIdx).Text = "0"
         Else
-            textPps(DeviceIdx).Text = CStr((CDbl(textTime(DeviceIdx).Text) / (DataPacketsCounter(DeviceIdx) + ErrorPacketsCounter(DeviceIdx))) * 1000)
+            textPps(DeviceIdx).Text = CStr((CDbl(textTime(DeviceIdx).Text) / (NumOfPackets)) * 1000)
         End If
         textSerialNumber(DeviceIdx).Text = ""
         textBLVersion(DeviceIdx).Text = ""
