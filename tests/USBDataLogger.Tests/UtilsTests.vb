@@ -1,4 +1,4 @@
-' Tests of 003_Utilities (module Utilities.Utils), one per job.
+' Tests of src/Utilities (module Utilities.Utils), one per job.
 ' U6 (OpenDbConnection) needs an OLE DB provider, which Mono lacks: not tested.
 ' Run with MONO_IOMAP=all so that OpenLog's "\log.out" path maps to '/'.
 Public Class UtilsTests
