@@ -52,7 +52,7 @@ Partial Public Class Form1
 
         Dim DeviceList As New ArrayList()
         ' The same IDs are used in the self-test and must match it.
-        USBDevice.GetAllDevices(&HFAFA, 1240, DeviceList)
+        USBDevice.GetAllDevices(&HFAFA, VID, DeviceList)
 
         Dim OpenCount As Int32 = OpenDevicesCount()
         Dim Count As Int32 = DeviceList.Count
@@ -148,8 +148,7 @@ Partial Public Class Form1
 
 
     Private Sub btInitSensors_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btInitSensors.Click
-        ' 20 matches InitSensors.
-        SendControlMsg(20, Nothing)
+        SendControlMsg(ControlMessages.InitSensors, Nothing)
 
     End Sub
 
@@ -160,8 +159,8 @@ Partial Public Class Form1
         If rbAccelerometer.Checked Then sensor = 1
         If rbMagnetometer.Checked Then sensor = 2
         If rbDigitalGyro.Checked Then sensor = 3
-        ' Payload order is sensor, register address, data. 22 matches WriteI2CRegister.
-        SendControlMsg(22, New Byte() {sensor, HexStToByte(textWriteAddr.Text), HexStToByte(textWriteData.Text)})
+        ' Payload order is sensor, register address, data.
+        SendControlMsg(ControlMessages.WriteI2CRegister, New Byte() {sensor, HexStToByte(textWriteAddr.Text), HexStToByte(textWriteData.Text)})
     End Sub
 
     Private Sub btnReadI2cReg_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnReadI2cReg.Click
@@ -169,8 +168,8 @@ Partial Public Class Form1
         If rbAccelerometer.Checked Then sensor = 1
         If rbMagnetometer.Checked Then sensor = 2
         If rbDigitalGyro.Checked Then sensor = 3
-        ' 21 matches ReadI2CRegister. Only the sensor and the address are sent.
-        SendControlMsg(21, New Byte() {sensor, HexStToByte(textWriteAddr.Text)})
+        ' Only the sensor and the address are sent.
+        SendControlMsg(ControlMessages.ReadI2CRegister, New Byte() {sensor, HexStToByte(textWriteAddr.Text)})
     End Sub
 
     Private Sub BtnMagClrStat_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnMagClrStat.Click
@@ -207,7 +206,7 @@ Partial Public Class Form1
         Dim Data() As Byte
         Dim Data1 As Byte()
         Dim I As Integer
-        USBDevice.GetAllDevices(&HFAFA, 1240, List)
+        USBDevice.GetAllDevices(&HFAFA, VID, List)
         ' The test needs exactly one board present and not held by this form.
         If List.Count <> 1 Then
             MessageBox.Show("Device open test procedure requires that a device shall be connected to the system")
@@ -223,7 +222,7 @@ Partial Public Class Form1
         Dim ResponseBuffer As Byte() = New Byte(255) {}
         Dim Res As Int32
 
-        Data1 = New Byte() {49, 6}
+        Data1 = New Byte() {49, ControlMessages.PICVersion}
         Data = Data1
         Dev.Write(Data, Data.Length)
         Res = Dev.Read(ResponseBuffer, 0, ResponseBuffer.Length, 1000)
@@ -235,7 +234,7 @@ Partial Public Class Form1
         Dev = New USBDevice(List.Item(0))
         For I = 0 To 100
             List.Clear()
-            USBDevice.GetAllDevices(&HFAFA, 1240, List)
+            USBDevice.GetAllDevices(&HFAFA, VID, List)
             If List.Count <> 1 Then
                 MessageBox.Show("Device reported incorrect device count")
                 Dev.Dispose()

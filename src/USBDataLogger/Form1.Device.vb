@@ -155,13 +155,13 @@ Partial Public Class Form1
             If chkWriteLog.Checked Then WriteLog(RecvBuff, DataLen)
         End If
         If ErrorPacket Then
-            ' Subtype 18 carries flash data and is not counted as an error. Subtype 6 is reported
-            ' but also left out of ErrorPacketsCounter.
+            ' A ReadFlash reply carries flash data and is not counted as an error. A PICVersion reply
+            ' is reported but also left out of ErrorPacketsCounter.
             Select Case RecvBuff(1)
-                Case 18
+                Case ControlMessages.ReadFlash
                     FlashDataReceived(RecvBuff)
                 Case Else
-                    If RecvBuff(1) <> 6 Then ErrorPacketsCounter(Instance) += 1
+                    If RecvBuff(1) <> ControlMessages.PICVersion Then ErrorPacketsCounter(Instance) += 1
                     ReportError(RecvBuff, DataLen)
             End Select
         End If
@@ -239,7 +239,7 @@ Partial Public Class Form1
                     MinMagX = Math.Min(Mag_x, MinMagX)
                     MinMagY = Math.Min(Mag_y, MinMagY)
                     MinMagZ = Math.Min(Mag_z, MinMagZ)
-                    MaxMagSum = CSng(Math.Max(MaxMagSum, (Math.Pow(Math.Pow(Mag_x, 2) + Math.Pow(Mag_y, 2) + Math.Pow(Mag_z, 2), 0.5)) * 0.0009478672873228788))
+                    MaxMagSum = CSng(Math.Max(MaxMagSum, (Math.Pow(Math.Pow(Mag_x, 2) + Math.Pow(Mag_y, 2) + Math.Pow(Mag_z, 2), 0.5)) * MagResolution))
                 End If
                 ' The analog gyro is read unsigned and the digital gyro as two's complement. If
                 ' both flags are set, the analog form wins.
@@ -306,7 +306,7 @@ Partial Public Class Form1
                     MinMagX = Math.Min(Mag_x, MinMagX)
                     MinMagY = Math.Min(Mag_y, MinMagY)
                     MinMagZ = Math.Min(Mag_z, MinMagZ)
-                    MaxMagSum = CSng(Math.Max(MaxMagSum, (Math.Pow(Math.Pow(Mag_x, 2) + Math.Pow(Mag_y, 2) + Math.Pow(Mag_z, 2), 0.5)) * 0.0009478672873228788))
+                    MaxMagSum = CSng(Math.Max(MaxMagSum, (Math.Pow(Math.Pow(Mag_x, 2) + Math.Pow(Mag_y, 2) + Math.Pow(Mag_z, 2), 0.5)) * MagResolution))
                 End If
             End SyncLock
 
@@ -339,7 +339,7 @@ Partial Public Class Form1
             Exit Sub
         End If
         Dim Devices As New ArrayList()
-        GetAllDevices(64250, 1240, Devices)
+        GetAllDevices(64250, VID, Devices)
         Dim numOfDevices As Integer = Devices.Count
         Dim openedDevicesCount As Integer = OpenDevicesCount()
 

@@ -282,9 +282,8 @@ Partial Public Class Form1
             TB_MAG_Y.Value = CInt(MagY * MagResolution / MagGabsMax * 32768.0F)
             TB_MAG_Z.Value = CInt(MagZ * MagResolution / MagGabsMax * 32768.0F)
 
-            ' The magnitude uses this fixed factor, not MagResolution; raw (300, 400, 0) has
-            ' length 500 and shows 0.474.
-            LB_SumMAG.Text = ((((MagX ^ 2) + (MagY ^ 2) + (MagZ ^ 2)) ^ 0.5) * 0.0009478672873228788).ToString("0.000")
+            ' Raw (300, 400, 0) has length 500 and shows 0.474.
+            LB_SumMAG.Text = ((((MagX ^ 2) + (MagY ^ 2) + (MagZ ^ 2)) ^ 0.5) * MagResolution).ToString("0.000")
 
             ' update maximum and minimum values
             LB_MAG_MaxX.Text = (MaxMagX * MagResolution).ToString("0.000")
@@ -435,7 +434,7 @@ Partial Public Class Form1
 
         ' DataBuff(1) holds the reply code, DataBuff(2) usually a sensor bitmask or an address.
         Select Case (DataBuff(1))
-            Case 1, 135 ' Software download is done
+            Case ControlMessages.SoftwareUpdate, 135 ' Software download is done
                 ' DataBuff(2) is a per-sensor bitmask; equal to the full mask means every sensor
                 ' reported success.
                 If (DataBuff(2) = NumOfSensorsMask(CurrentInstance)) Then
