@@ -204,7 +204,6 @@ Partial Public Class Form1
         Dim Dev As USBDevice
         Dim List As New ArrayList()
         Dim Data() As Byte
-        Dim Data1 As Byte()
         Dim I As Integer
         USBDevice.GetAllDevices(&HFAFA, VID, List)
         ' The test needs exactly one board present and not held by this form.
@@ -222,8 +221,7 @@ Partial Public Class Form1
         Dim ResponseBuffer As Byte() = New Byte(255) {}
         Dim Res As Int32
 
-        Data1 = New Byte() {49, ControlMessages.PICVersion}
-        Data = Data1
+        Data = New Byte() {49, ControlMessages.PICVersion}
         Dev.Write(Data, Data.Length)
         Res = Dev.Read(ResponseBuffer, 0, ResponseBuffer.Length, 1000)
         Dev.Dispose()

@@ -400,7 +400,7 @@ Partial Public Class Form1
             ReadThread(DeviceIdx) = Nothing
         End If
         textTime(DeviceIdx).Text = DateTime.Now.Subtract(StartTime(DeviceIdx)).TotalSeconds.ToString
-        Dim NumOfPackets As Long = CLng(DataPacketsCounter(DeviceIdx) + ErrorPacketsCounter(DeviceIdx))
+        Dim NumOfPackets As Long = DataPacketsCounter(DeviceIdx) + ErrorPacketsCounter(DeviceIdx)
         If NumOfPackets = 0 Then
             textPps(DeviceIdx).Text = "0"
         Else
@@ -476,7 +476,7 @@ Partial Public Class Form1
         btnOpen.Enabled = True
     End Sub
     Private Sub btnStart_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnStart.Click
-        Call SendControlMsg(CInt(CurrentInstance), ControlMessages.StartData, Nothing)
+        Call SendControlMsg(CurrentInstance, ControlMessages.StartData, Nothing)
         ErrorPacketsCounter(CurrentInstance) = 0
         DataPacketsCounter(CurrentInstance) = 0
         ' Resetting the expected sequence number, together with the zeroed DataPacketsCounter,
@@ -495,10 +495,10 @@ Partial Public Class Form1
     End Sub
 
     Private Sub btnStop_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnStop.Click
-        Call SendControlMsg(CInt(CurrentInstance), ControlMessages.StopData, Nothing)
+        Call SendControlMsg(CurrentInstance, ControlMessages.StopData, Nothing)
         lblLog.Items.Add("Instanse " & (CurrentInstance + 1).ToString & " Stopped.")
         textTime(CurrentInstance).Text = DateTime.Now.Subtract(StartTime(CurrentInstance)).TotalSeconds.ToString
-        Dim NumOfPackets As Long = CLng(DataPacketsCounter(CurrentInstance) + ErrorPacketsCounter(CurrentInstance))
+        Dim NumOfPackets As Long = DataPacketsCounter(CurrentInstance) + ErrorPacketsCounter(CurrentInstance)
         ' The zero check avoids dividing by zero when nothing arrived. The result is milliseconds
         ' per packet: 10 s over 500 packets gives 20.
         If NumOfPackets = 0 Then
@@ -583,7 +583,7 @@ Partial Public Class Form1
     Private Sub btnGotoBootLoader_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBootLoader.Click
         lblLog.Items.Add("Sending reset command to device")
         SendControlMsg(ControlMessages.GoToBootLoader, Nothing)
-        DeviceToReopen = mHidComm(CInt(CurrentInstance)).UniqueID
+        DeviceToReopen = mHidComm(CurrentInstance).UniqueID
     End Sub
 
     Private Sub btnClearLog_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClearLog.Click

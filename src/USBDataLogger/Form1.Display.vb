@@ -199,7 +199,7 @@ Partial Public Class Form1
                 AccGabsMax = CInt(Math.Max(Math.Ceiling(max * AccResolution), 1))
                 LB_g1.Text = AccGabsMax.ToString() + " g"
                 ' The lower label mirrors the upper one: 4 g gives -4 g.
-                LB_g2.Text = CStr(-CDbl(AccGabsMax.ToString())) + " g"
+                LB_g2.Text = (-AccGabsMax).ToString() + " g"
             End If
 
             ' display in the progress bars

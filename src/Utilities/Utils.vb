@@ -61,9 +61,6 @@ Public Module Utils
     Public Sub DateToArray(ByVal d As Date, ByRef Array() As Byte, _
                            ByRef StartIndex As Integer)
         'Convert Date into Array 4 bytes
-        Dim dStr As String
-
-        dStr = d.ToString
         Array(StartIndex) = d.Day
         Array(StartIndex + 1) = d.Month
         Array(StartIndex + 2) = Fix(d.Year / 256)
@@ -149,15 +146,13 @@ Public Module Utils
                               ByVal Len As Integer) As String
         Dim SB As System.Text.StringBuilder
         Dim i As Integer
-        Dim S As String
 
         SB = New System.Text.StringBuilder(Len * 3 + 1)
         ' Each byte gives two hex digits and a space, e.g. {1, 171} gives "01 AB ".
         For i = 0 To Len - 1
             SB.Append(Data(index + i).ToString("X2") & " ")
         Next
-        S = SB.ToString
-        ArrayToHexString = S
+        ArrayToHexString = SB.ToString
     End Function
 
     Function Dos2WinHeb(ByRef Dos As String) As String
