@@ -112,8 +112,8 @@ Partial Public Class Form1
                 ' offset would produce.
                 If x_raw = 0 And y_raw = 0 And z_raw = 0 Then
                     Gx = 0
-                    Gx = 0
-                    Gx = 0
+                    Gy = 0
+                    Gz = 0
                 Else
                     ' Subtracting 1500 and dividing by 3.2 gives degrees per second, which
                     ' Math.PI/180 turns into radians per second; 1820 gives 100 deg/s, shown as
