@@ -59,8 +59,8 @@ Partial Public Class Form1
         btnOpen.Enabled = OpenCount < Count
         ' The combo box is rebuilt only when the device count changes, which keeps the user's
         ' choice between ticks.
-        If btnDeviceCount.Text <> Count.ToString Then
-            btnDeviceCount.Text = Count.ToString
+        If lblDeviceCount.Text <> Count.ToString Then
+            lblDeviceCount.Text = Count.ToString
             CmbInst.Items.Clear()
             CmbInst.Enabled = Not (Count = 0)
 
@@ -81,7 +81,7 @@ Partial Public Class Form1
                         End If
                     End If
                 Catch
-                    lblLog.Items.Add("Error 7755")
+                    lstLog.Items.Add("Error 7755")
                 End Try
             End If
         End If
@@ -100,7 +100,7 @@ Partial Public Class Form1
                 Dim TName As String
                 ' Slot 0 is used unless it is already taken, in which case slot 1 is used.
                 If IsUSBOpen(0) Then R = 1
-                lblLog.Items.Add("Reopening device " & (R + 1).ToString & " ")
+                lstLog.Items.Add("Reopening device " & (R + 1).ToString & " ")
                 TName = DeviceToReopen
 
                 ' The name is cleared before opening, so a failed open is not retried on later
@@ -196,8 +196,8 @@ Partial Public Class Form1
         CurrentInstance = CType(CmbInst.Text, Byte) - 1
     End Sub
 
-    Private Sub lblLog_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblLog.DoubleClick
-        lblLog.Items.Clear()
+    Private Sub lstLog_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles lstLog.DoubleClick
+        lstLog.Items.Clear()
     End Sub
 
     Private Sub btnBugtest_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnBugTest.Click

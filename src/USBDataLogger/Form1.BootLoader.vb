@@ -15,7 +15,7 @@ Partial Public Class Form1
 
         AddHandler BLI.DataChanged, AddressOf BLI_DataChanged
         AddHandler BLI.WriteProccess, AddressOf BLI_WriteProccess
-        lblLog.Items.Add("Instance " & (DeviceIndex + 1).ToString & " is in its bootloader.")
+        lstLog.Items.Add("Instance " & (DeviceIndex + 1).ToString & " is in its bootloader.")
         If BLI.Download(TextBoxEncFname.Text) Then DeviceToReopen = mHidComm(DeviceIndex).UniqueID
         mHidComm(DeviceIndex).Dispose()
         mHidComm(DeviceIndex) = Nothing

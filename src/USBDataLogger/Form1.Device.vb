@@ -130,7 +130,7 @@ Partial Public Class Form1
         ErrorPacket = (RecvBuff(0) = &H35 And DataLen > 0)
 
         If Not (DataPacket Or SpecialPacket Or ErrorPacket Or DataPacket9DOF) Then
-            lblLog.Items.Add("Packet received with wrong size - " & DataLen.ToString)
+            lstLog.Items.Add("Packet received with wrong size - " & DataLen.ToString)
             Exit Sub
         End If
 
@@ -349,14 +349,14 @@ Partial Public Class Form1
         ' CmbInst holds a 1-based instance number, and CurrentInstance is 0-based. CByte throws if
         ' the text is not a number.
         CurrentInstance = CByte(CmbInst.Text) - 1
-        Dim CurrentInstance1 As Byte = CByte(CurrentInstance + 1)
+        Dim InstanceNumber As Byte = CByte(CurrentInstance + 1)
 
         If numOfDevices = 0 Then
             MsgBox("Cant find attached device", MsgBoxStyle.Critical, "Error")
-        ElseIf NumOfDevicesFound < (CurrentInstance1) Then
-            MsgBox("Device Instance " & CurrentInstance1.ToString & " number is not valid", MsgBoxStyle.Critical, "Error")
+        ElseIf NumOfDevicesFound < (InstanceNumber) Then
+            MsgBox("Device Instance " & InstanceNumber.ToString & " number is not valid", MsgBoxStyle.Critical, "Error")
         ElseIf IsUSBOpen(CurrentInstance) Then
-            MsgBox("Device Instance " & CurrentInstance1.ToString & " Already Opened. Please Close First.", MsgBoxStyle.Critical, "Error")
+            MsgBox("Device Instance " & InstanceNumber.ToString & " Already Opened. Please Close First.", MsgBoxStyle.Critical, "Error")
 
         Else
             Dim DevUniqueID As String = ""
@@ -368,7 +368,7 @@ Partial Public Class Form1
                 DevUniqueID = CStr(Devices(CurrentInstance))
             End If
             If IsDeviceOpen(DevUniqueID) Then
-                MsgBox("Device Instance " & CurrentInstance1.ToString & " Already Opened. Please Close First.", MsgBoxStyle.Critical, "Error")
+                MsgBox("Device Instance " & InstanceNumber.ToString & " Already Opened. Please Close First.", MsgBoxStyle.Critical, "Error")
             Else
                 OpenDevice(CurrentInstance, DevUniqueID)
             End If
@@ -418,9 +418,9 @@ Partial Public Class Form1
             mHidComm(DeviceIdx).Dispose()
             mHidComm(DeviceIdx) = Nothing
             GC.Collect(0, GCCollectionMode.Forced)
-            lblLog.Items.Add("Instance " & (DeviceIdx + 1).ToString & " Closed.")
+            lstLog.Items.Add("Instance " & (DeviceIdx + 1).ToString & " Closed.")
         Else
-            lblLog.Items.Add("Instance " & (DeviceIdx + 1).ToString & " was already Closed.")
+            lstLog.Items.Add("Instance " & (DeviceIdx + 1).ToString & " was already Closed.")
         End If
         Exit Sub
 
@@ -440,7 +440,7 @@ Partial Public Class Form1
             'new device - open it
             mHidComm(DeviceIndex) = New USBDevice(DevUniqueID)
         Else
-            lblLog.Items.Add("Can't open USB instance " & DevInst.ToString & "UniqueID " & DevUniqueID & " - already open!?")
+            lstLog.Items.Add("Can't open USB instance " & DevInst.ToString & "UniqueID " & DevUniqueID & " - already open!?")
             Exit Sub
         End If
 
@@ -453,7 +453,7 @@ Partial Public Class Form1
 
 
             btnClose.Enabled = True 'We have at least one opned device
-            lblLog.Items.Add("Instance " & DevInst.ToString & " Opened.")
+            lstLog.Items.Add("Instance " & DevInst.ToString & " Opened.")
             ' The UniqueID must be stored before the thread starts, because ReaderThreadEntry
             ' exits at once while its OpenedDevices entry is empty.
             OpenedDevices(DeviceIndex) = mHidComm(DeviceIndex).UniqueID
@@ -490,13 +490,13 @@ Partial Public Class Form1
         Stopwatch(CurrentInstance) = New Stopwatch()
         Stopwatch(CurrentInstance).Start()
         StartTime(CurrentInstance) = DateTime.Now
-        lblLog.Items.Add("Instanse " & (CurrentInstance + 1).ToString & " Started.")
+        lstLog.Items.Add("Instanse " & (CurrentInstance + 1).ToString & " Started.")
         Exit Sub
     End Sub
 
     Private Sub btnStop_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnStop.Click
         Call SendControlMsg(CurrentInstance, ControlMessages.StopData, Nothing)
-        lblLog.Items.Add("Instanse " & (CurrentInstance + 1).ToString & " Stopped.")
+        lstLog.Items.Add("Instanse " & (CurrentInstance + 1).ToString & " Stopped.")
         textTime(CurrentInstance).Text = DateTime.Now.Subtract(StartTime(CurrentInstance)).TotalSeconds.ToString
         Dim NumOfPackets As Long = DataPacketsCounter(CurrentInstance) + ErrorPacketsCounter(CurrentInstance)
         ' The zero check avoids dividing by zero when nothing arrived. The result is milliseconds
@@ -575,19 +575,19 @@ Partial Public Class Form1
         ' The .mfw name is built from the hex file's base name with the extension changed.
         EncryptHEX(HEXFName, IO.Path.GetFileNameWithoutExtension(HEXFName) + ".mfw", Key)
         TextBoxEncFname.Text = IO.Path.GetDirectoryName(HEXFName) + "\" + IO.Path.GetFileNameWithoutExtension(HEXFName) + ".mfw"
-        lblLog.Items.Add("File Encrypted to:")
-        lblLog.Items.Add(TextBoxEncFname.Text)
+        lstLog.Items.Add("File Encrypted to:")
+        lstLog.Items.Add(TextBoxEncFname.Text)
 
     End Sub
 
     Private Sub btnGotoBootLoader_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBootLoader.Click
-        lblLog.Items.Add("Sending reset command to device")
+        lstLog.Items.Add("Sending reset command to device")
         SendControlMsg(ControlMessages.GoToBootLoader, Nothing)
         DeviceToReopen = mHidComm(CurrentInstance).UniqueID
     End Sub
 
     Private Sub btnClearLog_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClearLog.Click
-        lblLog.Items.Clear()
+        lstLog.Items.Clear()
     End Sub
 
 #End Region

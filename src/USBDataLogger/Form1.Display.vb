@@ -41,12 +41,12 @@ Partial Public Class Form1
         btnWriteI2cReg.Enabled = state
         btnReadI2cReg.Enabled = state
 
-        comboLed1.Enabled = state
-        comboLed2.Enabled = state
-        comboLed3.Enabled = state
-        comboLed4.Enabled = state
-        comboLed5.Enabled = state
-        comboLed6.Enabled = state
+        chkLed1.Enabled = state
+        chkLed2.Enabled = state
+        chkLed3.Enabled = state
+        chkLed4.Enabled = state
+        chkLed5.Enabled = state
+        chkLed6.Enabled = state
 
         ProgressBar1.Enabled = state
 
@@ -325,34 +325,34 @@ Partial Public Class Form1
         DigitalGyroActive = False
 
         'Build Version:
-        lblLog.Items.Add("Build Version: " + strFirmwareVersion.Substring(0, 2))
+        lstLog.Items.Add("Build Version: " + strFirmwareVersion.Substring(0, 2))
         'BelsaniaVersion:
-        lblLog.Items.Add("Belsania Version: " + strFirmwareVersion.Substring(14, 2))
+        lstLog.Items.Add("Belsania Version: " + strFirmwareVersion.Substring(14, 2))
 
         ' Decode the HW type:
         Select Case (strFirmwareVersion.Substring(8, 2))
             Case "00"
-                lblLog.Items.Add("Device Model: TBD")
+                lstLog.Items.Add("Device Model: TBD")
                 NumOfsensors(CurrentInstance) = 2
                 NumOfSensorsMask(CurrentInstance) = 3
                 mModel(CurrentInstance) = "TBD"
             Case "01"
-                lblLog.Items.Add("Device Model: HT100")
+                lstLog.Items.Add("Device Model: HT100")
                 mModel(CurrentInstance) = "HT100"
                 NumOfsensors(CurrentInstance) = 6
                 NumOfSensorsMask(CurrentInstance) = 63
             Case "02"
-                lblLog.Items.Add("Device Model: AT100")
+                lstLog.Items.Add("Device Model: AT100")
                 NumOfsensors(CurrentInstance) = 2
                 NumOfSensorsMask(CurrentInstance) = 3
                 mModel(CurrentInstance) = "AT100"
             Case "03"
-                lblLog.Items.Add("Device Model: LT100")
+                lstLog.Items.Add("Device Model: LT100")
                 NumOfsensors(CurrentInstance) = 2
                 NumOfSensorsMask(CurrentInstance) = 3
                 mModel(CurrentInstance) = "LT100"
             Case Else
-                lblLog.Items.Add("Unknown Device Model")
+                lstLog.Items.Add("Unknown Device Model")
                 mModel(CurrentInstance) = ""
 
         End Select
@@ -381,7 +381,7 @@ Partial Public Class Form1
             Case Else
                 circuit = "Unknown"
         End Select
-        lblLog.Items.Add("Circuit type: " + circuit)
+        lstLog.Items.Add("Circuit type: " + circuit)
         textBoard(CurrentInstance).Text = circuit
 
         ' Decode the sensor type:
@@ -417,7 +417,7 @@ Partial Public Class Form1
             Case Else
                 MySensor = "Unknown"
         End Select
-        lblLog.Items.Add("Sensor Type: " + MySensor)
+        lstLog.Items.Add("Sensor Type: " + MySensor)
         textSensors(CurrentInstance).Text = MySensor
 
     End Sub
@@ -430,7 +430,7 @@ Partial Public Class Form1
     ''' <remarks></remarks>
     Private Sub ReportError(ByRef DataBuff() As Byte, ByVal DataLen As Integer)
         'The log window gets clearned when there are more then 100 lines in it.
-        If (lblLog.Items.Count > 100) Then lblLog.Items.Clear()
+        If (lstLog.Items.Count > 100) Then lstLog.Items.Clear()
 
         ' DataBuff(1) holds the reply code, DataBuff(2) usually a sensor bitmask or an address.
         Select Case (DataBuff(1))
@@ -438,9 +438,9 @@ Partial Public Class Form1
                 ' DataBuff(2) is a per-sensor bitmask; equal to the full mask means every sensor
                 ' reported success.
                 If (DataBuff(2) = NumOfSensorsMask(CurrentInstance)) Then
-                    lblLog.Items.Add("Software download completed for all " + NumOfsensors(CurrentInstance).ToString() + " sensors.")
+                    lstLog.Items.Add("Software download completed for all " + NumOfsensors(CurrentInstance).ToString() + " sensors.")
                 Else
-                    lblLog.Items.Add("Software download failed for sensors " + ParseSensorsNumbers(DataBuff(2)) + ".")
+                    lstLog.Items.Add("Software download failed for sensors " + ParseSensorsNumbers(DataBuff(2)) + ".")
                 End If
             Case ControlMessages.ReadRegister  ' // Read Reg - reply
                 Dim Data As String = ""
@@ -449,16 +449,16 @@ Partial Public Class Form1
                 For i As Integer = 3 To DataLen - 1
                     Data += Hex(DataBuff(i)).ToUpper + "h "
                 Next
-                lblLog.Items.Add("Reading ADDR: " + Hex(DataBuff(2)).ToUpper + "h. Data: " + Data)
+                lstLog.Items.Add("Reading ADDR: " + Hex(DataBuff(2)).ToUpper + "h. Data: " + Data)
             Case ControlMessages.PICVersion
                 ' Reply layout: bootloader version in bytes 2-17, firmware version in 18-33,
                 ' serial number in 34-49, all decoded with the system ANSI code page, so the
                 ' buffer must hold at least 50 bytes.
                 Dim FWVersion As String = System.Text.Encoding.Default.GetString(DataBuff, 18, 16)
-                lblLog.Items.Add("Bootloader version: " + System.Text.Encoding.Default.GetString(DataBuff, 2, 16))
-                lblLog.Items.Add("Firmware version   : " + FWVersion)
-                lblLog.Items.Add("Serial Number       : " + System.Text.Encoding.Default.GetString(DataBuff, 34, 16))
-                lblLog.Items.Add("Firmware Information:")
+                lstLog.Items.Add("Bootloader version: " + System.Text.Encoding.Default.GetString(DataBuff, 2, 16))
+                lstLog.Items.Add("Firmware version   : " + FWVersion)
+                lstLog.Items.Add("Serial Number       : " + System.Text.Encoding.Default.GetString(DataBuff, 34, 16))
+                lstLog.Items.Add("Firmware Information:")
                 ' Called before the sensor count is shown so that field reflects the decoded
                 ' firmware.
                 DetermineHardwareType(FWVersion)
@@ -471,41 +471,41 @@ Partial Public Class Form1
                 For i As Integer = 2 To DataLen - 1
                     FWVersion += Hex(DataBuff(i)).ToUpper + "h "
                 Next
-                lblLog.Items.Add("Sensors software version: " + FWVersion)
+                lstLog.Items.Add("Sensors software version: " + FWVersion)
             Case ControlMessages.ButtonPressed  ' Button Pushed
                 If (DataBuff(2) = 1) Then
                     pnlSW1.BackColor = Color.Green
-                    lblLog.Items.Add("Button Pressed.")
+                    lstLog.Items.Add("Button Pressed.")
                 Else
                     pnlSW1.BackColor = Color.Red
-                    lblLog.Items.Add("Button Released.")
+                    lstLog.Items.Add("Button Released.")
                 End If
             Case ControlMessages.USB_EXCECUTE_REPORT_SENSOR_IS_FOUND  ' All sensors is working
                 If (DataBuff(2) = NumOfSensorsMask(CurrentInstance)) Then
-                    lblLog.Items.Add(NumOfsensors(CurrentInstance).ToString + " Sensors Detected.")
+                    lstLog.Items.Add(NumOfsensors(CurrentInstance).ToString + " Sensors Detected.")
                 Else
-                    lblLog.Items.Add("Sensors " + ParseSensorsNumbers(DataBuff(2)) + " Wasn't Detected.")
+                    lstLog.Items.Add("Sensors " + ParseSensorsNumbers(DataBuff(2)) + " Wasn't Detected.")
                 End If
             Case ControlMessages.USB_EXCECUTE_SET_DPI ' Set the DPI value
                 If (DataBuff(2) = NumOfSensorsMask(CurrentInstance)) Then
-                    lblLog.Items.Add("All sensors are at Maximum Resolution.")
+                    lstLog.Items.Add("All sensors are at Maximum Resolution.")
                 Else
-                    lblLog.Items.Add("Sensors " + ParseSensorsNumbers(DataBuff(2)) + " are not at Maximum Resolution.")
+                    lstLog.Items.Add("Sensors " + ParseSensorsNumbers(DataBuff(2)) + " are not at Maximum Resolution.")
                 End If
             Case ControlMessages.USB_EXCECUTE_DOWNLOAD_SROM
                 If (DataBuff(2) = NumOfSensorsMask(CurrentInstance)) Then
-                    lblLog.Items.Add("All sensors are running from SROM.")
+                    lstLog.Items.Add("All sensors are running from SROM.")
                 Else
-                    lblLog.Items.Add("Sensors " + ParseSensorsNumbers(DataBuff(2)) + " are not running from SROM.")
+                    lstLog.Items.Add("Sensors " + ParseSensorsNumbers(DataBuff(2)) + " are not running from SROM.")
                 End If
             Case ControlMessages.USB_EXCECUTE_ENABLE_LASERS_OUTPUT
                 If (DataBuff(2) = NumOfSensorsMask(CurrentInstance)) Then
-                    lblLog.Items.Add("All sensors Laser are Enabled.")
+                    lstLog.Items.Add("All sensors Laser are Enabled.")
                 Else
-                    lblLog.Items.Add("Sensors " + ParseSensorsNumbers(DataBuff(2)) + " Laser are Disabled")
+                    lstLog.Items.Add("Sensors " + ParseSensorsNumbers(DataBuff(2)) + " Laser are Disabled")
                 End If
             Case Else
-                lblLog.Items.Add("Error Packet: Error=" & DataBuff(1).ToString & ", Sensor=" & DataBuff(2).ToString)
+                lstLog.Items.Add("Error Packet: Error=" & DataBuff(1).ToString & ", Sensor=" & DataBuff(2).ToString)
         End Select
     End Sub
 
@@ -539,7 +539,7 @@ Partial Public Class Form1
         ReadCount = mHidComm(Instance).Write(Buffer, Buffer.Length)
         ' -1 from Write is treated as a lost device and closes it.
         If (ReadCount = -1) Then
-            lblLog.Items.Add("CloseDevice because of write ERR")
+            lstLog.Items.Add("CloseDevice because of write ERR")
             CloseDevice(Instance)
             MsgBox("Error while sending message to device or invalid device (instanse " + Instance.ToString + ")", 0, "Error")
         Else
@@ -609,8 +609,8 @@ Partial Public Class Form1
     ''' <param name="sender"></param>
     ''' <param name="e"></param>
     ''' <remarks></remarks>
-    Private Sub comboLed1_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles comboLed4.CheckedChanged, comboLed3.CheckedChanged, comboLed2.CheckedChanged, comboLed1.CheckedChanged, comboLed6.CheckedChanged, comboLed5.CheckedChanged
-        ' The LED number is the last character of the checkbox name, so comboLed5 sends 5; names
+    Private Sub chkLed_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkLed4.CheckedChanged, chkLed3.CheckedChanged, chkLed2.CheckedChanged, chkLed1.CheckedChanged, chkLed6.CheckedChanged, chkLed5.CheckedChanged
+        ' The LED number is the last character of the checkbox name, so chkLed5 sends 5; names
         ' must end in one digit or CInt throws.
         Dim Button As Integer = CInt(Strings.Right(DirectCast(sender, Windows.Forms.CheckBox).Name, 1))
 
@@ -659,18 +659,18 @@ Partial Public Class Form1
         ' The reply holds the page in byte 2 and the 60 data bytes in 3 to 62. It is compared with
         ' the last pattern written, so a newer test replaces the expected data.
         If (DataBuff(2) <> FlashWriteData(0)) Then
-            lblLog.Items.Add("ERROR: Flash page is incorrect.")
+            lstLog.Items.Add("ERROR: Flash page is incorrect.")
             Exit Sub
         End If
 
         For i As Byte = 1 To 60
             If (FlashWriteData(i) <> DataBuff(2 + i)) Then
-                lblLog.Items.Add("ERROR: Flash Verify failed.")
+                lstLog.Items.Add("ERROR: Flash Verify failed.")
                 Exit Sub
             End If
         Next
 
-        lblLog.Items.Add("Flash Verified OK.")
+        lstLog.Items.Add("Flash Verified OK.")
     End Sub
 
     ''' <summary>
@@ -681,7 +681,7 @@ Partial Public Class Form1
     ''' <remarks>These functions are used via events</remarks>
     Public Sub BLI_DataChanged(ByVal sender As Object, ByVal comment As String)
         lblDLProcess.Text = comment
-        lblLog.Items.Add(comment)
+        lstLog.Items.Add(comment)
     End Sub
 
     ''' <summary>

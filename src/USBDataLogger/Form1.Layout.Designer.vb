@@ -14,7 +14,7 @@ Partial Public Class Form1
         Me.Label2 = New System.Windows.Forms.Label()
         Me.Label3 = New System.Windows.Forms.Label()
         Me.TB_Time0 = New System.Windows.Forms.TextBox()
-        Me.lblLog = New System.Windows.Forms.ListBox()
+        Me.lstLog = New System.Windows.Forms.ListBox()
         Me.DisplayTimer = New System.Timers.Timer()
         Me.Label4 = New System.Windows.Forms.Label()
         Me.TB_Pps0 = New System.Windows.Forms.TextBox()
@@ -64,13 +64,13 @@ Partial Public Class Form1
         Me.btnWriteData = New System.Windows.Forms.Button()
         Me.Label7 = New System.Windows.Forms.Label()
         Me.btnGetSROMID = New System.Windows.Forms.Button()
-        Me.comboLed1 = New System.Windows.Forms.CheckBox()
-        Me.comboLed2 = New System.Windows.Forms.CheckBox()
-        Me.comboLed3 = New System.Windows.Forms.CheckBox()
-        Me.comboLed4 = New System.Windows.Forms.CheckBox()
+        Me.chkLed1 = New System.Windows.Forms.CheckBox()
+        Me.chkLed2 = New System.Windows.Forms.CheckBox()
+        Me.chkLed3 = New System.Windows.Forms.CheckBox()
+        Me.chkLed4 = New System.Windows.Forms.CheckBox()
         Me.GroupBox3 = New System.Windows.Forms.GroupBox()
-        Me.comboLed6 = New System.Windows.Forms.CheckBox()
-        Me.comboLed5 = New System.Windows.Forms.CheckBox()
+        Me.chkLed6 = New System.Windows.Forms.CheckBox()
+        Me.chkLed5 = New System.Windows.Forms.CheckBox()
         Me.GroupBox4 = New System.Windows.Forms.GroupBox()
         Me.GroupBox5 = New System.Windows.Forms.GroupBox()
         Me.btInitSensors = New System.Windows.Forms.Button()
@@ -249,7 +249,7 @@ Partial Public Class Form1
         Me.LB_SerialNumber1 = New System.Windows.Forms.Label()
         Me.GroupBox14 = New System.Windows.Forms.GroupBox()
         Me.btnBugTest = New System.Windows.Forms.Button()
-        Me.btnDeviceCount = New System.Windows.Forms.Label()
+        Me.lblDeviceCount = New System.Windows.Forms.Label()
         Me.Label74 = New System.Windows.Forms.Label()
         Me.GroupBox15 = New System.Windows.Forms.GroupBox()
         Me.Label21 = New System.Windows.Forms.Label()
@@ -379,16 +379,16 @@ Partial Public Class Form1
         Me.TB_Time0.TabIndex = 7
         Me.TB_Time0.Text = "0"
         '
-        'lblLog
+        'lstLog
         '
-        Me.lblLog.Anchor = System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right
-        Me.lblLog.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(177, Byte))
-        Me.lblLog.FormattingEnabled = True
-        Me.lblLog.Location = New System.Drawing.Point(16, 23)
-        Me.lblLog.Name = "lblLog"
-        Me.lblLog.ScrollAlwaysVisible = True
-        Me.lblLog.Size = New System.Drawing.Size(355, 199)
-        Me.lblLog.TabIndex = 9
+        Me.lstLog.Anchor = System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right
+        Me.lstLog.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(177, Byte))
+        Me.lstLog.FormattingEnabled = True
+        Me.lstLog.Location = New System.Drawing.Point(16, 23)
+        Me.lstLog.Name = "lstLog"
+        Me.lstLog.ScrollAlwaysVisible = True
+        Me.lstLog.Size = New System.Drawing.Size(355, 199)
+        Me.lstLog.TabIndex = 9
         '
         'DisplayTimer
         '
@@ -907,58 +907,58 @@ Partial Public Class Form1
         Me.btnGetSROMID.TabIndex = 29
         Me.btnGetSROMID.Text = "Get Sensors SROM ID"
         '
-        'comboLed1
+        'chkLed1
         '
-        Me.comboLed1.AutoSize = True
-        Me.comboLed1.CheckAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.comboLed1.Location = New System.Drawing.Point(10, 23)
-        Me.comboLed1.Name = "comboLed1"
-        Me.comboLed1.Size = New System.Drawing.Size(17, 31)
-        Me.comboLed1.TabIndex = 30
-        Me.comboLed1.Text = "1"
-        Me.comboLed1.UseVisualStyleBackColor = True
+        Me.chkLed1.AutoSize = True
+        Me.chkLed1.CheckAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.chkLed1.Location = New System.Drawing.Point(10, 23)
+        Me.chkLed1.Name = "chkLed1"
+        Me.chkLed1.Size = New System.Drawing.Size(17, 31)
+        Me.chkLed1.TabIndex = 30
+        Me.chkLed1.Text = "1"
+        Me.chkLed1.UseVisualStyleBackColor = True
         '
-        'comboLed2
+        'chkLed2
         '
-        Me.comboLed2.AutoSize = True
-        Me.comboLed2.CheckAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.comboLed2.Location = New System.Drawing.Point(36, 23)
-        Me.comboLed2.Name = "comboLed2"
-        Me.comboLed2.Size = New System.Drawing.Size(17, 31)
-        Me.comboLed2.TabIndex = 31
-        Me.comboLed2.Text = "2"
-        Me.comboLed2.UseVisualStyleBackColor = True
+        Me.chkLed2.AutoSize = True
+        Me.chkLed2.CheckAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.chkLed2.Location = New System.Drawing.Point(36, 23)
+        Me.chkLed2.Name = "chkLed2"
+        Me.chkLed2.Size = New System.Drawing.Size(17, 31)
+        Me.chkLed2.TabIndex = 31
+        Me.chkLed2.Text = "2"
+        Me.chkLed2.UseVisualStyleBackColor = True
         '
-        'comboLed3
+        'chkLed3
         '
-        Me.comboLed3.AutoSize = True
-        Me.comboLed3.CheckAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.comboLed3.Location = New System.Drawing.Point(62, 23)
-        Me.comboLed3.Name = "comboLed3"
-        Me.comboLed3.Size = New System.Drawing.Size(17, 31)
-        Me.comboLed3.TabIndex = 32
-        Me.comboLed3.Text = "3"
-        Me.comboLed3.UseVisualStyleBackColor = True
+        Me.chkLed3.AutoSize = True
+        Me.chkLed3.CheckAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.chkLed3.Location = New System.Drawing.Point(62, 23)
+        Me.chkLed3.Name = "chkLed3"
+        Me.chkLed3.Size = New System.Drawing.Size(17, 31)
+        Me.chkLed3.TabIndex = 32
+        Me.chkLed3.Text = "3"
+        Me.chkLed3.UseVisualStyleBackColor = True
         '
-        'comboLed4
+        'chkLed4
         '
-        Me.comboLed4.AutoSize = True
-        Me.comboLed4.CheckAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.comboLed4.Location = New System.Drawing.Point(88, 23)
-        Me.comboLed4.Name = "comboLed4"
-        Me.comboLed4.Size = New System.Drawing.Size(17, 31)
-        Me.comboLed4.TabIndex = 33
-        Me.comboLed4.Text = "4"
-        Me.comboLed4.UseVisualStyleBackColor = True
+        Me.chkLed4.AutoSize = True
+        Me.chkLed4.CheckAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.chkLed4.Location = New System.Drawing.Point(88, 23)
+        Me.chkLed4.Name = "chkLed4"
+        Me.chkLed4.Size = New System.Drawing.Size(17, 31)
+        Me.chkLed4.TabIndex = 33
+        Me.chkLed4.Text = "4"
+        Me.chkLed4.UseVisualStyleBackColor = True
         '
         'GroupBox3
         '
-        Me.GroupBox3.Controls.Add(Me.comboLed6)
-        Me.GroupBox3.Controls.Add(Me.comboLed5)
-        Me.GroupBox3.Controls.Add(Me.comboLed4)
-        Me.GroupBox3.Controls.Add(Me.comboLed2)
-        Me.GroupBox3.Controls.Add(Me.comboLed3)
-        Me.GroupBox3.Controls.Add(Me.comboLed1)
+        Me.GroupBox3.Controls.Add(Me.chkLed6)
+        Me.GroupBox3.Controls.Add(Me.chkLed5)
+        Me.GroupBox3.Controls.Add(Me.chkLed4)
+        Me.GroupBox3.Controls.Add(Me.chkLed2)
+        Me.GroupBox3.Controls.Add(Me.chkLed3)
+        Me.GroupBox3.Controls.Add(Me.chkLed1)
         Me.GroupBox3.Location = New System.Drawing.Point(397, 287)
         Me.GroupBox3.Name = "GroupBox3"
         Me.GroupBox3.Size = New System.Drawing.Size(163, 60)
@@ -966,27 +966,27 @@ Partial Public Class Form1
         Me.GroupBox3.TabStop = False
         Me.GroupBox3.Text = "LED Controls"
         '
-        'comboLed6
+        'chkLed6
         '
-        Me.comboLed6.AutoSize = True
-        Me.comboLed6.CheckAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.comboLed6.Location = New System.Drawing.Point(141, 23)
-        Me.comboLed6.Name = "comboLed6"
-        Me.comboLed6.Size = New System.Drawing.Size(17, 31)
-        Me.comboLed6.TabIndex = 35
-        Me.comboLed6.Text = "6"
-        Me.comboLed6.UseVisualStyleBackColor = True
+        Me.chkLed6.AutoSize = True
+        Me.chkLed6.CheckAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.chkLed6.Location = New System.Drawing.Point(141, 23)
+        Me.chkLed6.Name = "chkLed6"
+        Me.chkLed6.Size = New System.Drawing.Size(17, 31)
+        Me.chkLed6.TabIndex = 35
+        Me.chkLed6.Text = "6"
+        Me.chkLed6.UseVisualStyleBackColor = True
         '
-        'comboLed5
+        'chkLed5
         '
-        Me.comboLed5.AutoSize = True
-        Me.comboLed5.CheckAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.comboLed5.Location = New System.Drawing.Point(114, 23)
-        Me.comboLed5.Name = "comboLed5"
-        Me.comboLed5.Size = New System.Drawing.Size(17, 31)
-        Me.comboLed5.TabIndex = 34
-        Me.comboLed5.Text = "5"
-        Me.comboLed5.UseVisualStyleBackColor = True
+        Me.chkLed5.AutoSize = True
+        Me.chkLed5.CheckAlign = System.Drawing.ContentAlignment.TopCenter
+        Me.chkLed5.Location = New System.Drawing.Point(114, 23)
+        Me.chkLed5.Name = "chkLed5"
+        Me.chkLed5.Size = New System.Drawing.Size(17, 31)
+        Me.chkLed5.TabIndex = 34
+        Me.chkLed5.Text = "5"
+        Me.chkLed5.UseVisualStyleBackColor = True
         '
         'GroupBox4
         '
@@ -2779,7 +2779,7 @@ Partial Public Class Form1
         '
         Me.GroupBoxLog.Controls.Add(Me.chkWriteLog)
         Me.GroupBoxLog.Controls.Add(Me.btnClearLog)
-        Me.GroupBoxLog.Controls.Add(Me.lblLog)
+        Me.GroupBoxLog.Controls.Add(Me.lstLog)
         Me.GroupBoxLog.Location = New System.Drawing.Point(4, 494)
         Me.GroupBoxLog.Name = "GroupBoxLog"
         Me.GroupBoxLog.Size = New System.Drawing.Size(385, 267)
@@ -2969,7 +2969,7 @@ Partial Public Class Form1
         'GroupBox14
         '
         Me.GroupBox14.Controls.Add(Me.btnBugTest)
-        Me.GroupBox14.Controls.Add(Me.btnDeviceCount)
+        Me.GroupBox14.Controls.Add(Me.lblDeviceCount)
         Me.GroupBox14.Controls.Add(Me.Label74)
         Me.GroupBox14.Controls.Add(Me.btnStart)
         Me.GroupBox14.Controls.Add(Me.CmbInst)
@@ -2993,17 +2993,17 @@ Partial Public Class Form1
         Me.btnBugTest.Text = "Bug Test"
         Me.btnBugTest.UseVisualStyleBackColor = True
         '
-        'btnDeviceCount
+        'lblDeviceCount
         '
-        Me.btnDeviceCount.AutoSize = True
-        Me.btnDeviceCount.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(177, Byte))
-        Me.btnDeviceCount.ForeColor = System.Drawing.SystemColors.ActiveCaption
-        Me.btnDeviceCount.Location = New System.Drawing.Point(108, 26)
-        Me.btnDeviceCount.Name = "btnDeviceCount"
-        Me.btnDeviceCount.Size = New System.Drawing.Size(15, 14)
-        Me.btnDeviceCount.TabIndex = 36
-        Me.btnDeviceCount.Text = "0"
-        Me.btnDeviceCount.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblDeviceCount.AutoSize = True
+        Me.lblDeviceCount.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(177, Byte))
+        Me.lblDeviceCount.ForeColor = System.Drawing.SystemColors.ActiveCaption
+        Me.lblDeviceCount.Location = New System.Drawing.Point(108, 26)
+        Me.lblDeviceCount.Name = "lblDeviceCount"
+        Me.lblDeviceCount.Size = New System.Drawing.Size(15, 14)
+        Me.lblDeviceCount.TabIndex = 36
+        Me.lblDeviceCount.Text = "0"
+        Me.lblDeviceCount.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
         'Label74
         '

@@ -145,14 +145,10 @@ Partial Public Class Form1
     Friend WithEvents Label9 As System.Windows.Forms.Label
     Friend WithEvents btnReadData As System.Windows.Forms.Button
     Friend WithEvents btnGetSROMID As System.Windows.Forms.Button
-    ''' <summary>
-    ''' Declared as CheckBox, not ComboBox, so each holds its value in Checked, not in a selected
-    ''' item.
-    ''' </summary>
-    Friend WithEvents comboLed4 As System.Windows.Forms.CheckBox
-    Friend WithEvents comboLed3 As System.Windows.Forms.CheckBox
-    Friend WithEvents comboLed2 As System.Windows.Forms.CheckBox
-    Friend WithEvents comboLed1 As System.Windows.Forms.CheckBox
+    Friend WithEvents chkLed4 As System.Windows.Forms.CheckBox
+    Friend WithEvents chkLed3 As System.Windows.Forms.CheckBox
+    Friend WithEvents chkLed2 As System.Windows.Forms.CheckBox
+    Friend WithEvents chkLed1 As System.Windows.Forms.CheckBox
     Friend WithEvents GroupBox4 As System.Windows.Forms.GroupBox
     Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
     Friend WithEvents GroupBox5 As System.Windows.Forms.GroupBox
@@ -192,8 +188,8 @@ Partial Public Class Form1
     Friend WithEvents GroupBox7 As System.Windows.Forms.GroupBox
     Friend WithEvents Label20 As System.Windows.Forms.Label
     Friend WithEvents TB_FlashPage As System.Windows.Forms.TextBox
-    Friend WithEvents comboLed6 As System.Windows.Forms.CheckBox
-    Friend WithEvents comboLed5 As System.Windows.Forms.CheckBox
+    Friend WithEvents chkLed6 As System.Windows.Forms.CheckBox
+    Friend WithEvents chkLed5 As System.Windows.Forms.CheckBox
     Friend WithEvents Label22 As System.Windows.Forms.Label
     ''' <summary>
     ''' System.Timers.Timer raises Elapsed on a thread-pool thread unless SynchronizingObject is
@@ -256,11 +252,7 @@ Partial Public Class Form1
     Friend WithEvents Label66 As System.Windows.Forms.Label
     Friend WithEvents Label70 As System.Windows.Forms.Label
     Friend WithEvents Label74 As System.Windows.Forms.Label
-    ''' <summary>
-    ''' Declared as a Label even though its prefix suggests a button. Code must use it through Label
-    ''' members.
-    ''' </summary>
-    Friend WithEvents btnDeviceCount As System.Windows.Forms.Label
+    Friend WithEvents lblDeviceCount As System.Windows.Forms.Label
     Friend WithEvents Label75 As System.Windows.Forms.Label
     Friend WithEvents textNumOfSensors0 As System.Windows.Forms.Label
     Friend WithEvents Label76 As System.Windows.Forms.Label
@@ -287,7 +279,7 @@ Partial Public Class Form1
     Friend WithEvents Label2 As System.Windows.Forms.Label
     Friend WithEvents Label3 As System.Windows.Forms.Label
     Friend WithEvents TB_Time0 As System.Windows.Forms.TextBox
-    Friend WithEvents lblLog As System.Windows.Forms.ListBox
+    Friend WithEvents lstLog As System.Windows.Forms.ListBox
     ''' <summary>
     ''' Like tmrAutoConnect, this is a System.Timers.Timer, not a Forms timer. Its Elapsed handler
     ''' can run on a thread-pool thread and can overlap a previous run if that run takes longer than

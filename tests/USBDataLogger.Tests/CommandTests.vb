@@ -121,7 +121,7 @@ Public Class CommandTests
     Public Sub LedBoxesSwitchTheirLeds()
         Using Boards As New BoardFolder()
             Dim F = Opened(Boards)
-            Dim Boxes = {F.comboLed1, F.comboLed2, F.comboLed3, F.comboLed4, F.comboLed5, F.comboLed6}
+            Dim Boxes = {F.chkLed1, F.chkLed2, F.chkLed3, F.chkLed4, F.chkLed5, F.chkLed6}
             Dim Saved As TextWriter = Console.Out
             Dim Board As New StringWriter()
             Console.SetOut(Board)

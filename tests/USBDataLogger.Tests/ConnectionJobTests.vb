@@ -39,7 +39,7 @@ Public Class ConnectionJobTests
             Try
                 Boards.Unplug("B1")
                 Assert.True(WaitLog(F, "Instance 1 Closed."))
-                Assert.True(WaitFor(Function() F.btnDeviceCount.Text = "0"))
+                Assert.True(WaitFor(Function() F.lblDeviceCount.Text = "0"))
                 Boards.PlugBack("B1")
                 Assert.True(WaitLog(F, "Reopening device 1"))
                 Assert.True(WaitFor(Function() LastLine(F, "Instance 1 Opened.") > LastLine(F, "Reopening device 1")))
@@ -93,11 +93,11 @@ Public Class ConnectionJobTests
                                    End Sub
             Try
                 Guard.Start()
-                Dim Lines As Integer = F.lblLog.Items.Count
+                Dim Lines As Integer = F.lstLog.Items.Count
                 F.btnBugTest.PerformClick()
                 Pump(150)
                 Assert.Empty(Dialogs)
-                Assert.Equal(Lines, F.lblLog.Items.Count)
+                Assert.Equal(Lines, F.lstLog.Items.Count)
             Finally
                 Guard.Dispose()
                 CloseForm(F)

@@ -65,7 +65,7 @@ Public Module FormDriver
     End Sub
 
     Public Function LogLines(ByVal F As USBDataLogger.Form1) As List(Of String)
-        Return F.lblLog.Items.Cast(Of Object).Select(Function(i) CStr(i)).ToList()
+        Return F.lstLog.Items.Cast(Of Object).Select(Function(i) CStr(i)).ToList()
     End Function
 
     Public Function LogHas(ByVal F As USBDataLogger.Form1, ByVal Text As String) As Boolean
@@ -80,7 +80,7 @@ Public Module FormDriver
     Public Function StartForm(ByVal Boards As Integer) As USBDataLogger.Form1
         Dim F As New USBDataLogger.Form1()
         F.Show()
-        Assert.True(WaitFor(Function() F.btnDeviceCount.Text = Boards.ToString), "Attached Devices: " & F.btnDeviceCount.Text)
+        Assert.True(WaitFor(Function() F.lblDeviceCount.Text = Boards.ToString), "Attached Devices: " & F.lblDeviceCount.Text)
         Return F
     End Function
 

@@ -44,10 +44,10 @@ Public Class StreamingTests
             Try
                 Click(F.btnStart)
                 Assert.True(WaitLog(F, "Packet received with wrong size - 20"))
-                Dim Lines As Integer = F.lblLog.Items.Count
+                Dim Lines As Integer = F.lstLog.Items.Count
                 Threading.Thread.Sleep(300)
-                Assert.Equal(Lines, F.lblLog.Items.Count)
-                Assert.True(WaitFor(Function() F.lblLog.Items.Count > Lines))
+                Assert.Equal(Lines, F.lstLog.Items.Count)
+                Assert.True(WaitFor(Function() F.lstLog.Items.Count > Lines))
             Finally
                 CloseForm(F)
             End Try
@@ -83,10 +83,10 @@ Public Class StreamingTests
                 Next
 
                 F.btnClearLog.PerformClick()
-                Assert.Empty(F.lblLog.Items)
-                F.lblLog.Items.Add("Instance 1 Closed.")
-                GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(F.lblLog, {EventArgs.Empty})
-                Assert.Empty(F.lblLog.Items)
+                Assert.Empty(F.lstLog.Items)
+                F.lstLog.Items.Add("Instance 1 Closed.")
+                GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(F.lstLog, {EventArgs.Empty})
+                Assert.Empty(F.lstLog.Items)
             Finally
                 CloseForm(F)
             End Try
