@@ -16,7 +16,7 @@ Public Class BootloaderTests
         Return LogLines(F).Where(Function(i) i.Contains(Text)).Count()
     End Function
 
-    ' P21 and P23: EncryptHEX's .mfw lands beside the hex file; "Download FW" resets the board into its
+    ' EncryptHEX's .mfw lands beside the hex file; "Download FW" resets the board into its
     ' bootloader, reopens it, downloads with the progress bar, and the board comes back verified in
     ' application mode and is reopened.
     <Fact>

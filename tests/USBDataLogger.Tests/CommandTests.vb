@@ -1,4 +1,4 @@
-' P10-P17: the board commands of an opened board, as the user sees their answers.
+' The board commands of an opened board, as the user sees their answers.
 Public Class CommandTests
 
     ''' <summary>Plugs in one board per "firmware/mask" (B1, B2), opens each and clicks Get SW Ver. on it.</summary>
@@ -16,7 +16,7 @@ Public Class CommandTests
         Return F
     End Function
 
-    ' P10 with its rules: a sensor board (circuit 07) has 1 sensor whatever its model says; an
+    ' A sensor board (circuit 07) has 1 sensor whatever its model says; an
     ' unknown model shows no model and 6 sensors.
     <Fact>
     Public Sub GetVersionShowsDeviceInformation()
@@ -34,7 +34,7 @@ Public Class CommandTests
         End Using
     End Sub
 
-    ' P11 with its rule: a partial mask (45 of an HT100's 63) names the sensors that failed.
+    ' A partial mask (45 of an HT100's 63) names the sensors that failed.
     <Fact>
     Public Sub SensorsSoftwareDownloadReportsSensors()
         Using Boards As New BoardFolder()
@@ -48,7 +48,7 @@ Public Class CommandTests
         End Using
     End Sub
 
-    ' P12: a value written to a register reads back.
+    ' A value written to a register reads back.
     <Fact>
     Public Sub SensorsDataReadsBackWhatWasWritten()
         Using Boards As New BoardFolder()
@@ -62,7 +62,7 @@ Public Class CommandTests
         End Using
     End Sub
 
-    ' P13: the board's SROM ids 2A 03.
+    ' The board's SROM ids 2A 03.
     <Fact>
     Public Sub SromIdShowsSensorsSoftwareVersion()
         Using Boards As New BoardFolder()
@@ -73,7 +73,7 @@ Public Class CommandTests
         End Using
     End Sub
 
-    ' P14, full mask and (second board) a partial mask naming the sensors that are not ready.
+    ' Full mask and (second board) a partial mask naming the sensors that are not ready.
     <Fact>
     Public Sub InitSensorsReportsEachStep()
         Using Boards As New BoardFolder()
@@ -93,7 +93,7 @@ Public Class CommandTests
         End Using
     End Sub
 
-    ' P15: each I2C sensor keeps its own value at the same address.
+    ' Each I2C sensor keeps its own value at the same address.
     <Fact>
     Public Sub I2cDataReadsBackPerSensor()
         Using Boards As New BoardFolder()
@@ -116,7 +116,7 @@ Public Class CommandTests
         End Using
     End Sub
 
-    ' P16: each box turns its own LED on and off (the board reports the LEDs lit on the console).
+    ' Each box turns its own LED on and off (the board reports the LEDs lit on the console).
     <Fact>
     Public Sub LedBoxesSwitchTheirLeds()
         Using Boards As New BoardFolder()
@@ -139,7 +139,7 @@ Public Class CommandTests
         End Using
     End Sub
 
-    ' P17 with its rules: the page written reads back OK; a flash packet then streamed by the board
+    ' The page written reads back OK; a flash packet then streamed by the board
     ' with the same page but other data, or with another page, fails the verify.
     <Fact>
     Public Sub FlashTestVerifiesPage()

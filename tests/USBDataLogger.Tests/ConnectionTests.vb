@@ -1,6 +1,6 @@
 Public Class ConnectionTests
 
-    ' P1: the window opens, auto-connect counts the attached boards, fills the instance list and enables Open.
+    ' The window opens, auto-connect counts the attached boards, fills the instance list and enables Open.
     <Fact>
     Public Sub StartCountsAttachedBoards()
         Using Boards As New BoardFolder()

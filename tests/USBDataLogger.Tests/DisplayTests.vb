@@ -1,4 +1,4 @@
-' P4-P9, P18, P19: what the display shows from the board's stream. Each test opens one board, asks for its
+' What the display shows from the board's stream. Each test opens one board, asks for its
 ' versions (so the model and sensor set are known), starts streaming and waits for the DisplayTimer.
 Public Class DisplayTests
 
@@ -40,7 +40,7 @@ Public Class DisplayTests
                     "Y1 " & F.LB_SensorData_Y1.Text & " after " & N() & " packets of " & PerPacket)
     End Sub
 
-    ' P4 with its rules: the &H30 byte layout per model (HT100 DY1 6 SH1 12; AT100 DY1 signed low 6 high 8,
+    ' The &H30 byte layout per model (HT100 DY1 6 SH1 12; AT100 DY1 signed low 6 high 8,
     ' SH1 10; TBD DY1 8 SH1 14); a shutter of 255 shows "Disabled".
     <Fact>
     Public Sub OpticalDataPerModelLayout()
@@ -59,7 +59,7 @@ Public Class DisplayTests
         Next
     End Sub
 
-    ' P4 from &H34 (AT100): Delta Y1 and Shutter1 of the first of the eight samples, Y1 the sum of all eight.
+    ' From &H34 (AT100): Delta Y1 and Shutter1 of the first of the eight samples, Y1 the sum of all eight.
     <Fact>
     Public Sub OpticalDataFrom9DofPackets()
         Stream("0100000002010100", {Packet(&H34, 50, 6, &HFD, 7, &HFF, 8, 20, 9, 1, 12, 2, 15, 3, 18, 4, 21, 5, 24, 6, 27, 7)},
@@ -70,7 +70,7 @@ Public Class DisplayTests
             End Sub)
     End Sub
 
-    ' P5: load cells from &H33 (ADC0 6-7, ADC1 12-13 little endian) of a sensor set 08 board; bars 0-200 px.
+    ' Load cells from &H33 (ADC0 6-7, ADC1 12-13 little endian) of a sensor set 08 board; bars 0-200 px.
     <Fact>
     Public Sub LoadCells()
         Stream("0100000002010800", {Packet(&H33, 24, 6, 0, 7, 2, 12, &HFF, 13, 3)},
@@ -81,7 +81,7 @@ Public Class DisplayTests
             End Sub)
     End Sub
 
-    ' P6: accelerometer from &H34 (38-43 little endian, 16384 counts = 1 g): values, bars, SUM, 3D view,
+    ' Accelerometer from &H34 (38-43 little endian, 16384 counts = 1 g): values, bars, SUM, 3D view,
     ' min/max held across new values, Clr.
     <Fact>
     Public Sub Accelerometer()
@@ -107,7 +107,7 @@ Public Class DisplayTests
             End Sub)
     End Sub
 
-    ' P7: magnetometer from &H34 (44-49 high byte first, 0.0009478673 gauss/count): values, bars, SUM, min/max, Clr.
+    ' Magnetometer from &H34 (44-49 high byte first, 0.0009478673 gauss/count): values, bars, SUM, min/max, Clr.
     <Fact>
     Public Sub Magnetometer()
         ' X 1055, Y -1582, Z 528 counts
@@ -127,7 +127,7 @@ Public Class DisplayTests
             End Sub)
     End Sub
 
-    ' P8 analog: gyro from &H33 of a sensor set 06 board (unsigned 0-1023 counts, 3300 mV, 1500 mV = 0 rad/s).
+    ' Analog gyro from &H33 of a sensor set 06 board (unsigned 0-1023 counts, 3300 mV, 1500 mV = 0 rad/s).
     ' The same &H33 packet also carries accelerometer X (12-13) and magnetometer X (18-19), little endian.
     <Fact>
     Public Sub AnalogGyro()
@@ -140,7 +140,7 @@ Public Class DisplayTests
             End Sub)
     End Sub
 
-    ' P8 digital: gyro from &H34 of a sensor set 07 board (32-37 little endian signed, 10000 counts = 1.527 rad/s),
+    ' Digital gyro from &H34 of a sensor set 07 board (32-37 little endian signed, 10000 counts = 1.527 rad/s),
     ' Temp 30, Status 31; bars, min/max held across new values, Clr.
     <Fact>
     Public Sub DigitalGyro()
@@ -160,7 +160,7 @@ Public Class DisplayTests
             End Sub)
     End Sub
 
-    ' P9: LED Fault / Overflow / Other Error boxes from bytes 3, 4, 5 of &H30 and of &H34 packets, bit 0 on the
+    ' LED Fault / Overflow / Other Error boxes from bytes 3, 4, 5 of &H30 and of &H34 packets, bit 0 on the
     ' first box, bit 7 not shown.
     <Fact>
     Public Sub ErrorFlags()
@@ -173,7 +173,7 @@ Public Class DisplayTests
             End Sub)
     End Sub
 
-    ' P18: the board's button event: pressed turns the sw1 panel green, released red.
+    ' The board's button event: pressed turns the sw1 panel green, released red.
     <Fact>
     Public Sub BoardButton()
         Stream("0100000002010100", {"35 17 01"},
@@ -185,7 +185,7 @@ Public Class DisplayTests
             End Sub)
     End Sub
 
-    ' P19: other &H35 packets are error reports, logged and counted (data packets are not).
+    ' Other &H35 packets are error reports, logged and counted (data packets are not).
     <Fact>
     Public Sub ErrorPacketsFromBoard()
         Stream("0100000002010100", {"35 40 02", Packet(&H30, 54)},

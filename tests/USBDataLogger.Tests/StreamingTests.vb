@@ -1,11 +1,11 @@
-' P3 and P20 through Form1 and one stand-in board.
+' Streaming and the log file, through Form1 and one stand-in board.
 Public Class StreamingTests
 
     Private Shared Function Packets(ByVal F As USBDataLogger.Form1) As Integer
         Return CInt(F.TB_DataPacketsCounter0.Text)
     End Function
 
-    ' P3: Start / Stop: packets, error packets, lost packets, max packet interval, seconds and ms per
+    ' Start / Stop: packets, error packets, lost packets, max packet interval, seconds and ms per
     ' packet. Rules: the first packet after Start (sequence 248) resyncs without a loss; a packet of
     ' the wrong size is refused (its number 250 then counts as lost); a gap across the wrap counts in
     ' full (252 expected, 4 received: 8 lost).
@@ -54,7 +54,7 @@ Public Class StreamingTests
         End Using
     End Sub
 
-    ' P20: raw packets go to log.out only while "Write data to Log File" is ticked; Clear Log and a
+    ' Raw packets go to log.out only while "Write data to Log File" is ticked; Clear Log and a
     ' double click on the list empty it.
     <Fact>
     Public Sub LogFileAndClearLog()

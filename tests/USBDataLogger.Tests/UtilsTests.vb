@@ -1,12 +1,12 @@
-' Tests of src/Utilities (module Utilities.Utils), one per job.
-' U6 (OpenDbConnection) needs an OLE DB provider, which Mono lacks: not tested.
+' Tests of src/Utilities (module Utilities.Utils).
+' OpenDbConnection needs an OLE DB provider, which Mono lacks: not tested.
 ' Run with MONO_IOMAP=all so that OpenLog's "\log.out" path maps to '/'.
 Public Class UtilsTests
 
     Private Shared ReadOnly Ansi As Encoding = Encoding.GetEncoding(1252)
 
     <Fact>
-    Public Sub U1_PacksBytesAndNumbers()
+    Public Sub PacksBytesAndNumbers()
         ' NumToArray: big-endian, higher bytes dropped, StartIndex moved past them.
         Dim a(5) As Byte, idx As Integer = 1
         Utils.NumToArray(&H30102, a, idx, 2)
@@ -37,7 +37,7 @@ Public Class UtilsTests
     End Sub
 
     <Fact>
-    Public Sub U2_LogFileIsOverwrittenAndWritten()
+    Public Sub LogFileIsOverwrittenAndWritten()
         Dim dir = Path.Combine(Path.GetTempPath(), "UtilsTests_" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(dir)
         Dim logFile = Path.Combine(dir, "log.out")
@@ -62,7 +62,7 @@ Public Class UtilsTests
     End Sub
 
     <Fact>
-    Public Sub U3_ArrayToHexString()
+    Public Sub ArrayToHexString()
         Assert.Equal("01 AB ", Utils.ArrayToHexString(New Byte() {0, 1, 171, 255}, 1, 2))
         Assert.Equal("", Utils.ArrayToHexString(New Byte() {1}, 0, 0))
         Dim Full(255) As Byte
@@ -71,7 +71,7 @@ Public Class UtilsTests
     End Sub
 
     <Fact>
-    Public Sub U4_Dos2WinHeb()
+    Public Sub Dos2WinHeb()
         ' Reversed; 128-154 map onto 224-250; comma 44 -> '.', double quote 34 -> '~'.
         Dim dos = Ansi.GetString(New Byte() {128, 129, 154, 44, 34, 65})
         Dim expected = Ansi.GetString(New Byte() {65, 126, 46, 250, 225, 224})
@@ -79,13 +79,13 @@ Public Class UtilsTests
     End Sub
 
     <Fact>
-    Public Sub U5_IPAddresses()
+    Public Sub IPAddresses()
         Assert.Equal("192.168.1.25", Utils.BuildIPAddress("192.168.1.10", 25))
         Assert.Equal(CByte(77), Utils.GetIPClassD(Net.IPAddress.Parse("10.0.0.77")))
     End Sub
 
     <Fact>
-    Public Sub U7_CreateObjID()
+    Public Sub CreateObjID()
         Assert.Equal("Dev", Utils.CreateObjID("Dev"))
         Assert.Equal("Dev03", Utils.CreateObjID("Dev", 3))
         Assert.Equal("Dev123", Utils.CreateObjID("Dev", 123))

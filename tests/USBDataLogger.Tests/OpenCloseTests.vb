@@ -1,5 +1,5 @@
-' P2, P24-P27 through Form1 and the stand-in boards.
-Public Class ConnectionJobTests
+' Opening, closing, unplugging and two boards, through Form1 and the stand-in boards.
+Public Class OpenCloseTests
 
     Private Shared Function Streams(ByVal F As USBDataLogger.Form1, ByVal Counter As TextBox) As Boolean
         Return WaitFor(Function() CInt(Counter.Text) > 0)
@@ -9,7 +9,7 @@ Public Class ConnectionJobTests
         Return LogLines(F).FindLastIndex(Function(s) s.Contains(Text))
     End Function
 
-    ' P2: instance 1 opens (logged), streams while open, its Device 1 Information is filled by
+    ' Instance 1 opens (logged), streams while open, its Device 1 Information is filled by
     ' "Get SW Ver." and cleared when it is closed (logged).
     <Fact>
     Public Sub OpenStreamCloseClearsDeviceInfo()
@@ -31,7 +31,7 @@ Public Class ConnectionJobTests
         End Using
     End Sub
 
-    ' P24: a board unplugged while open is closed, and reopened (and streams) when it is back.
+    ' A board unplugged while open is closed, and reopened (and streams) when it is back.
     <Fact>
     Public Sub UnpluggedBoardIsClosedAndReopened()
         Using Boards As New BoardFolder()
@@ -51,7 +51,7 @@ Public Class ConnectionJobTests
         End Using
     End Sub
 
-    ' P24 with two boards: while instance 2 is chosen and streaming, board 1 is unplugged and reopened
+    ' With two boards: while instance 2 is chosen and streaming, board 1 is unplugged and reopened
     ' into slot 1; the reopen speaks to board 1 only, so board 2 goes on streaming.
     <Fact>
     Public Sub ReopenedBoardLeavesOtherStreaming()
@@ -77,7 +77,7 @@ Public Class ConnectionJobTests
         End Using
     End Sub
 
-    ' P25: Bug Test with exactly one board, not opened by the program, shows nothing and returns.
+    ' Bug Test with exactly one board, not opened by the program, shows nothing and returns.
     <Fact>
     Public Sub BugTestPassesSilently()
         Using Boards As New BoardFolder()
@@ -105,7 +105,7 @@ Public Class ConnectionJobTests
         End Using
     End Sub
 
-    ' P26: two boards open at once; the instance list decides whose samples feed the displays.
+    ' Two boards open at once; the instance list decides whose samples feed the displays.
     <Fact>
     Public Sub InstanceListChoosesDisplayedBoard()
         Using Boards As New BoardFolder()
@@ -135,7 +135,7 @@ Public Class ConnectionJobTests
         End Using
     End Sub
 
-    ' P27: closing the window closes the open board (logged) without hanging on its reader thread,
+    ' Closing the window closes the open board (logged) without hanging on its reader thread,
     ' and the board stops streaming.
     <Fact>
     Public Sub ClosingWindowClosesBoard()
