@@ -34,7 +34,7 @@ namespace OpenGLView
 
 		static float angle = 0.0f;
 		/// <summary>
-		/// angle and step are not read in the shown code.
+		/// angle and step are not read.
 		/// </summary>
 		static float step = 1.35f;
 

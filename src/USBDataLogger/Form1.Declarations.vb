@@ -1,7 +1,6 @@
 Imports System.Timers
 Imports System.Threading
 Imports HID_USB
-Imports USB_Driver
 
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form

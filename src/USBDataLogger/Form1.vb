@@ -6,7 +6,6 @@ Imports System.IO.Pipes
 Imports System.Timers
 Imports System.Globalization 'Needed for Culture matching switch
 Imports System.Math
-Imports HID_USB.Constants
 Imports Utilities
 Imports System.Runtime.InteropServices
 
