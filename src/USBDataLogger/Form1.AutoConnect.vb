@@ -182,7 +182,7 @@ Partial Public Class Form1
         MaxMagSum = 0
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+    Private Sub BtnGyroClrStat_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnGyroClrStat.Click
         GyroMin_x = 0
         GyroMin_y = 0
         GyroMin_z = 0

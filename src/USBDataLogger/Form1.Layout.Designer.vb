@@ -184,7 +184,7 @@ Partial Public Class Form1
         Me.LB_GYRO_V_Z = New System.Windows.Forms.Label()
         Me.LB_GYRO_V_Y = New System.Windows.Forms.Label()
         Me.LB_GYRO_V_X = New System.Windows.Forms.Label()
-        Me.Button1 = New System.Windows.Forms.Button()
+        Me.BtnGyroClrStat = New System.Windows.Forms.Button()
         Me.Label44 = New System.Windows.Forms.Label()
         Me.Label45 = New System.Windows.Forms.Label()
         Me.Label46 = New System.Windows.Forms.Label()
@@ -2146,7 +2146,7 @@ Partial Public Class Form1
         Me.GroupBox10.Controls.Add(Me.LB_GYRO_V_Z)
         Me.GroupBox10.Controls.Add(Me.LB_GYRO_V_Y)
         Me.GroupBox10.Controls.Add(Me.LB_GYRO_V_X)
-        Me.GroupBox10.Controls.Add(Me.Button1)
+        Me.GroupBox10.Controls.Add(Me.BtnGyroClrStat)
         Me.GroupBox10.Controls.Add(Me.Label44)
         Me.GroupBox10.Controls.Add(Me.Label45)
         Me.GroupBox10.Controls.Add(Me.Label46)
@@ -2260,15 +2260,15 @@ Partial Public Class Form1
         Me.LB_GYRO_V_X.Text = "VALX"
         Me.LB_GYRO_V_X.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
-        'Button1
+        'BtnGyroClrStat
         '
-        Me.Button1.Anchor = System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right
-        Me.Button1.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(177, Byte))
-        Me.Button1.Location = New System.Drawing.Point(134, 454)
-        Me.Button1.Name = "Button1"
-        Me.Button1.Size = New System.Drawing.Size(39, 23)
-        Me.Button1.TabIndex = 79
-        Me.Button1.Text = "Clr"
+        Me.BtnGyroClrStat.Anchor = System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right
+        Me.BtnGyroClrStat.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(177, Byte))
+        Me.BtnGyroClrStat.Location = New System.Drawing.Point(134, 454)
+        Me.BtnGyroClrStat.Name = "BtnGyroClrStat"
+        Me.BtnGyroClrStat.Size = New System.Drawing.Size(39, 23)
+        Me.BtnGyroClrStat.TabIndex = 79
+        Me.BtnGyroClrStat.Text = "Clr"
         '
         'Label44
         '

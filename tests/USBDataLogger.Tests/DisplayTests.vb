@@ -154,7 +154,7 @@ Public Class DisplayTests
                 Assert.True(WaitFor(Function() Texts(F.LB_GYRO_X, F.LB_GYRO_Z) = "0.000 -1.527"), Texts(F.LB_GYRO_X, F.LB_GYRO_Z))
                 Assert.Equal("1.527 0.000 0.000 0.000 -1.527 -1.527", Texts(F.LB_GYRO_MaxX, F.LB_GYRO_MaxY, F.LB_GYRO_MaxZ, F.LB_GYRO_MinX, F.LB_GYRO_MinY, F.LB_GYRO_MinZ))
 
-                F.Button1.PerformClick()
+                F.BtnGyroClrStat.PerformClick()
                 Assert.True(WaitFor(Function() F.LB_GYRO_MaxX.Text = "0.000"), F.LB_GYRO_MaxX.Text)
                 Assert.Equal("0.000 0.000 0.000 0.000 0.000 -1.527", Texts(F.LB_GYRO_MaxX, F.LB_GYRO_MaxY, F.LB_GYRO_MaxZ, F.LB_GYRO_MinX, F.LB_GYRO_MinY, F.LB_GYRO_MinZ))
             End Sub)
