@@ -399,13 +399,7 @@ Partial Public Class Form1
             'end reading thready
             ReadThread(DeviceIdx) = Nothing
         End If
-        textTime(DeviceIdx).Text = DateTime.Now.Subtract(StartTime(DeviceIdx)).TotalSeconds.ToString
-        Dim NumOfPackets As Long = DataPacketsCounter(DeviceIdx) + ErrorPacketsCounter(DeviceIdx)
-        If NumOfPackets = 0 Then
-            textPps(DeviceIdx).Text = "0"
-        Else
-            textPps(DeviceIdx).Text = CStr((CDbl(textTime(DeviceIdx).Text) / (NumOfPackets)) * 1000)
-        End If
+        ShowDuration(DeviceIdx)
         textSerialNumber(DeviceIdx).Text = ""
         textBLVersion(DeviceIdx).Text = ""
         textSWVersion(DeviceIdx).Text = ""
@@ -497,16 +491,21 @@ Partial Public Class Form1
     Private Sub btnStop_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnStop.Click
         Call SendControlMsg(CurrentInstance, ControlMessages.StopData, Nothing)
         lstLog.Items.Add("Instanse " & (CurrentInstance + 1).ToString & " Stopped.")
-        textTime(CurrentInstance).Text = DateTime.Now.Subtract(StartTime(CurrentInstance)).TotalSeconds.ToString
-        Dim NumOfPackets As Long = DataPacketsCounter(CurrentInstance) + ErrorPacketsCounter(CurrentInstance)
+        ShowDuration(CurrentInstance)
+        Exit Sub
+    End Sub
+
+    ''' <summary>Shows the seconds since Start (or since the open) and the milliseconds per packet.</summary>
+    Private Sub ShowDuration(ByVal Instance As Integer)
+        textTime(Instance).Text = DateTime.Now.Subtract(StartTime(Instance)).TotalSeconds.ToString
+        Dim NumOfPackets As Long = DataPacketsCounter(Instance) + ErrorPacketsCounter(Instance)
         ' The zero check avoids dividing by zero when nothing arrived. The result is milliseconds
         ' per packet: 10 s over 500 packets gives 20.
         If NumOfPackets = 0 Then
-            textPps(CurrentInstance).Text = "0"
+            textPps(Instance).Text = "0"
         Else
-            textPps(CurrentInstance).Text = CStr((CDbl(textTime(CurrentInstance).Text) / (NumOfPackets)) * 1000)
+            textPps(Instance).Text = CStr((CDbl(textTime(Instance).Text) / (NumOfPackets)) * 1000)
         End If
-        Exit Sub
     End Sub
 
     Private Sub Form1_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
